@@ -1,0 +1,60 @@
+Public Class PDSSetting
+
+    Private Sub useTrusted_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles useTrusted.CheckedChanged
+        dbName.Enabled = Not useTrusted.Checked
+        dbPassword.Enabled = Not useTrusted.Checked
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Try
+            Me.DialogResult = Windows.Forms.DialogResult.OK
+
+            'save the settings
+            My.Settings.ProjectURL = URLName.Text
+            My.Settings.ProjectUserName = dbName.Text
+            My.Settings.ProjectPassword = dbPassword.Text
+            My.Settings.ProjectTrusted = useTrusted.Checked
+
+            My.Settings.Save()
+
+            Cursor = Cursors.WaitCursor
+
+            If general.login Then
+                Me.Cursor = Cursors.Default
+                Close()
+            End If
+
+        Catch ex As Exception
+            ProjTool.Program.loginStatus = 1
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    Private Sub PDSSetting_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            URLName.Text = My.Settings.ProjectURL
+            dbName.Text = My.Settings.ProjectUserName
+            dbPassword.Text = My.Settings.ProjectPassword
+            useTrusted.Checked = My.Settings.ProjectTrusted
+
+            'set default value for url name
+            If URLName.Text.Equals("") Then
+                URLName.Text = DirectCast(DirectCast(GlobalData.objmsp.CurrProject, Microsoft.Office.Interop.MSProject._MSProject).ActiveProject, Microsoft.Office.Interop.MSProject._IProjectDoc).ServerURL
+            End If
+        Catch ex As Exception
+        End Try
+
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim frm As New PDSSetting
+        frm.ShowDialog()
+    End Sub
+
+    Private Sub BtnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCancel.Click
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+End Class
