@@ -112,7 +112,7 @@ Public Class CustomFields
 
     Private Sub Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Help.Click
         Try
-            Dim helpPath = GlobalData.AppPath & "\template.pdf"
+            Dim helpPath = GlobalData.AppPath & "/template.pdf"
 
 
             'Open the file

@@ -166,6 +166,20 @@ Public Class Msp
             End With
 #End Region
 
+#Region "Reports button"
+            btnDynamicButtons = CommandBarPopup.Controls.Add( _
+                Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
+            With btnDynamicButtons
+                .Caption = "&Reports"
+                .Visible = True
+                .ShortcutText = "Ctrl+R"
+                .Parameter = "5"
+                .DescriptionText = "&Reports"
+                .Tag = "&Reports"
+                .Enabled = True
+            End With
+#End Region
+
 #Region "Workspace Templates button"
             btnCustomTemplateButtons = CommandBarPopup.Controls.Add( _
                 Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
@@ -746,10 +760,10 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
 #End Region
 
     Private Sub LoadIcons()
-        ' CodeBase is a URI, so GetDirectoryName returns something like "file:\C:\Addin"; the
-        ' Replace strips the "file:\" prefix to leave a plain folder path.
+        ' CodeBase is a URI, so GetDirectoryName returns something like "file:/opt/Addin"; the
+        ' Replace strips the "file:" prefix to leave a plain folder path.
         AppPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
-        AppPath = AppPath.Replace("file:\", "")
+        AppPath = AppPath.Replace("file:", "")
 
         ' Load all the graphics files used as form icons.
         Dim picFileName As String = AppPath & "\folder-explorer.ico"
@@ -763,7 +777,7 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
     Private Sub Reset()
         Dim doc As Xml.XmlDocument
         AppPath = Path.GetDirectoryName(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
-        AppPath = AppPath.Replace("file:\", "")
+        AppPath = AppPath.Replace("file:", "")
         Dim docfilename As String = AppPath & "\Debug.xml"
         doc = New Xml.XmlDocument
         ' With no resolver, loading does not fetch external DTDs or entities.
@@ -794,6 +808,13 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
         Handles btnCustomTemplateButtons.Click
         Dim f As New CustomFields
         f.ShowDialog()
+    End Sub
+
+    Private Sub btnDynamicButtons_Click(ByVal Ctrl As _
+        Office.CommandBarButton, ByRef CancelDefault As Boolean) _
+        Handles btnDynamicButtons.Click
+        Dim f As New Reports
+        f.Show()
     End Sub
 
     Private Sub btnReportsButtons_Click(ByVal Ctrl As _

@@ -121,7 +121,7 @@ Partial Class OpenSmart
         '
         Me.PictureBox2.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox2.Image = Global.MsProjectTool2007Addin.My.Resources.Resources.leftpil
+        Me.PictureBox2.Image = Global.MsProjectTool2007Addin.Resources.leftpil
         Me.PictureBox2.Location = New System.Drawing.Point(570, 22)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(20, 23)
@@ -132,7 +132,7 @@ Partial Class OpenSmart
         '
         Me.PictureBox1.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me.PictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox1.Image = Global.MsProjectTool2007Addin.My.Resources.Resources.rightpil
+        Me.PictureBox1.Image = Global.MsProjectTool2007Addin.Resources.rightpil
         Me.PictureBox1.Location = New System.Drawing.Point(593, 22)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(20, 23)

@@ -76,6 +76,33 @@ Public Class OpenSmart
             loadProject(True)
         End If
     End Sub
+    Private Sub checkinProject()
+        Dim ok As Boolean = True
+        Dim checkinCount As Boolean = False
+        Dim sError As String = ""
+        If MsgBox(" Do you wish to checkin the selected projects. ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+        Else
+            For i As Integer = 0 To dgProjList.RowCount - 1
+                If CBool(dgProjList.Rows(i).Cells(GridCells.CheckBox).Value) = True Then
+                    ok = False
+                    Try
+                        Program.projectSvc.QueueCheckInProject(Guid.NewGuid, New Guid(dgProjList.Rows(i).Cells(GridCells.PROJ_UID).Value.ToString), True, Guid.NewGuid, "Checked in by:" & My.Settings.UName)
+                    Catch ex As System.Web.Services.Protocols.SoapException
+                        checkinCount = True
+                        sError = sError & dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString & vbCrLf
+                    End Try
+                End If
+            Next
+            If checkinCount = True Then
+                MsgBox("The following projects could not be checkedin " & vbCrLf & sError, MsgBoxStyle.Critical)
+            ElseIf ok = True Then
+                MsgBox("Please select at least 1 project", MsgBoxStyle.Exclamation)
+            Else
+                MsgBox("Selected project(s) successfully checked in.")
+            End If
+            loadProject(True)
+        End If
+    End Sub
     Private Sub loadProject(ByVal load As Boolean)
         Try
             ' general.readLoad is called repeatedly until BConnected is set. A Cancel result
@@ -88,6 +115,7 @@ Public Class OpenSmart
             Loop
             ' Each load returns to the project list view and hides the detail pane.
             SplitContainer1.Panel2Collapsed = True
+            SplitContainer1.Panel1Collapsed = False
             If GlobalData.BConnected Then
                 Me.Cursor = Cursors.WaitCursor
                 StatusStrip1.Items(0).Text = "Loading projects"
@@ -156,11 +184,11 @@ Public Class OpenSmart
                         row(4) = projectRow.Item("PROJ_CHECKOUTBY_NAME").ToString
 
                         ' On the first load the filters are not applied, and pmList collects each
-                        ' distinct checked-out-by name. iLoaded becomes True only after
+                        ' distinct owner name. iLoaded becomes True only after
                         ' OpenSmart_Load finishes that first load.
                         If iLoaded = False Then
-                            If (row(4) <> "" And pmList.FindString(row(4)) < 0) Then
-                                pmList.Items.Add(row(4))
+                            If (projectOwnerName <> "" And pmList.FindString(projectOwnerName) < 0) Then
+                                pmList.Items.Add(projectOwnerName)
                             End If
                         End If
                         If iLoaded = True Then
@@ -173,7 +201,7 @@ Public Class OpenSmart
                             ElseIf CheckedOut.SelectedIndex = 2 AndAlso row(4) <> "" Then
                                 row(0) = "00000000-0000-0000-0000-000000000000"
                             End If
-                            If pmList.SelectedIndex > 0 AndAlso pmList.SelectedText = row(3) Then
+                            If pmList.SelectedIndex > 0 AndAlso pmList.Text <> projectOwnerName Then
                                 row(0) = "00000000-0000-0000-0000-000000000000"
                             End If
                             ' The search is a case-insensitive substring match on the project
@@ -458,6 +486,26 @@ Public Class OpenSmart
 
     End Sub
 
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For i As Integer = 0 To dgProjList.RowCount - 1
+            If CBool(dgProjList.Rows(i).Cells(GridCells.CheckBox).Value) = True Then
+                Dim newName As String = InputBox("New name of " & dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString & ":", "Rename")
+                If newName.Equals(String.Empty) Then Exit Sub
+                Try
+                    Me.Cursor = Cursors.WaitCursor
+                    Program.projectSvc.QueueRenameProject(Guid.NewGuid, New Guid(dgProjList.Rows(i).Cells(GridCells.PROJ_UID).Value.ToString), newName)
+                Catch sEx As System.Web.Services.Protocols.SoapException
+                    MsgBox(Program.CatchSoapException(sEx))
+                Finally
+                    Me.Cursor = Cursors.Default
+                End Try
+                loadProject(True)
+                Exit Sub
+            End If
+        Next
+        MsgBox("Please select a project.")
+    End Sub
+
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         ' No tells the caller there is nothing to open.
         Me.DialogResult = Windows.Forms.DialogResult.No
@@ -568,13 +616,14 @@ Public Class OpenSmart
 
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
-        ' A SplitContainer cannot collapse both panels, so collapsing one here brings the other
-        ' back.
+        ' Collapsing one panel does not bring the other back under Mono, so it is shown here.
         SplitContainer1.Panel2Collapsed = True
+        SplitContainer1.Panel1Collapsed = False
     End Sub
 
     Private Sub PictureBox1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         SplitContainer1.Panel1Collapsed = True
+        SplitContainer1.Panel2Collapsed = False
     End Sub
 
     Private Sub DataGridDetail_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridDetail.MouseDoubleClick

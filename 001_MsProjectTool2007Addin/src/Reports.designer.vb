@@ -315,7 +315,7 @@ Partial Class Reports
     Me.C1FlexReport.AllowFreezing = C1.Win.C1FlexGrid.AllowFreezingEnum.Both
     Me.C1FlexReport.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.Fixed
     Me.C1FlexReport.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
-    Me.C1FlexReport.CellButtonImage = Global.MsProjectTool2007Addin.My.Resources.Resources.moveup
+    Me.C1FlexReport.CellButtonImage = Global.MsProjectTool2007Addin.Resources.moveup
     Me.C1FlexReport.ColumnInfo = resources.GetString("C1FlexReport.ColumnInfo")
     Me.C1FlexReport.Dock = System.Windows.Forms.DockStyle.Fill
     Me.C1FlexReport.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -422,7 +422,7 @@ Partial Class Reports
     Me.C1FlexHeader.AllowFreezing = C1.Win.C1FlexGrid.AllowFreezingEnum.Both
     Me.C1FlexHeader.AllowMerging = C1.Win.C1FlexGrid.AllowMergingEnum.Fixed
     Me.C1FlexHeader.AllowSorting = C1.Win.C1FlexGrid.AllowSortingEnum.None
-    Me.C1FlexHeader.CellButtonImage = Global.MsProjectTool2007Addin.My.Resources.Resources.moveup
+    Me.C1FlexHeader.CellButtonImage = Global.MsProjectTool2007Addin.Resources.moveup
     Me.C1FlexHeader.ColumnInfo = resources.GetString("C1FlexHeader.ColumnInfo")
     Me.C1FlexHeader.Dock = System.Windows.Forms.DockStyle.Fill
     Me.C1FlexHeader.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

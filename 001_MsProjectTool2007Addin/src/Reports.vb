@@ -15,6 +15,7 @@ Public Class Reports
       reportform = New ReportViewer
       reportform.ReportFileName = "illigal.rdlc"
       reportform.ReportDataName = "TaskStatus_Tasks"
+      reportform.ReportSet = rpset
       reportform.ShowDialog()
 
     Catch ex As Exception
@@ -97,10 +98,10 @@ Public Class Reports
 
           Dim row As Integer = 0
           Dim rowObjects(2) As Object
-          ' The length runs from the last backslash up to and including the dot, so the name keeps
+          ' The length runs from the last separator up to and including the dot, so the name keeps
           ' a trailing dot. For "C:\r\Weekly.aro", 11 - 4 = 7 characters from index 5 gives
           ' "Weekly.". The load and delete handlers depend on this and append only "aro".
-          rowObjects(0) = filens(i).Substring(filens(i).LastIndexOf("\") + 1, filens(i).LastIndexOf(".") - filens(i).LastIndexOf("\"))
+          rowObjects(0) = filens(i).Substring(filens(i).LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, filens(i).LastIndexOf(".") - filens(i).LastIndexOf(IO.Path.DirectorySeparatorChar))
           rowObjects(1) = "Userdefined"
 
           ReportList.Rows.Add(rowObjects)

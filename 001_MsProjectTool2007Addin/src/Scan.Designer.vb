@@ -281,7 +281,7 @@ Partial Class Scan
         '
         Me.PictureBox2.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me.PictureBox2.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox2.Image = Global.MsProjectTool2007Addin.My.Resources.Resources.leftpil
+        Me.PictureBox2.Image = Global.MsProjectTool2007Addin.Resources.leftpil
         Me.PictureBox2.Location = New System.Drawing.Point(357, 19)
         Me.PictureBox2.Name = "PictureBox2"
         Me.PictureBox2.Size = New System.Drawing.Size(20, 23)
@@ -293,7 +293,7 @@ Partial Class Scan
         '
         Me.PictureBox1.Anchor = System.Windows.Forms.AnchorStyles.Right
         Me.PictureBox1.Cursor = System.Windows.Forms.Cursors.Hand
-        Me.PictureBox1.Image = Global.MsProjectTool2007Addin.My.Resources.Resources.rightpil
+        Me.PictureBox1.Image = Global.MsProjectTool2007Addin.Resources.rightpil
         Me.PictureBox1.Location = New System.Drawing.Point(380, 19)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(20, 23)

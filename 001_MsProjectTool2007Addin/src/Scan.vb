@@ -147,6 +147,7 @@ Public Class Scan
         Dim projectRange As C1.Win.C1FlexGrid.CellRange
         Try
             Me.Cursor = Cursors.WaitCursor
+            SplitContainer1.Panel1Collapsed = False
             SplitContainer1.Panel2Collapsed = True
             ProgressBar1.Visible = False
             PictureBox1.Visible = False
@@ -1186,6 +1187,7 @@ Public Class Scan
     ''' what FixCopyFromPwatoTimeScale matches on.
     ''' </summary>
     Private Sub ScanDetail()
+        SplitContainer1.Panel2Collapsed = False ' Mono collapses both panels otherwise
         SplitContainer1.Panel1Collapsed = True
         ProgressBar1.Visible = True
         Try
@@ -1638,6 +1640,7 @@ Public Class Scan
     End Sub
 
     Private Sub PictureBox2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox2.Click
+        SplitContainer1.Panel1Collapsed = False
         SplitContainer1.Panel2Collapsed = True
     End Sub
 
@@ -1722,6 +1725,18 @@ Public Class Scan
     Dim Tasks As ProjTool.ProjectWebSvc.ProjectDataSet.TaskDataTable = Nothing
     Dim DatabaseProjectUniqueID As Integer = Nothing
     Dim ProjMan As String = "TBD"
+
+    ''' <summary>
+    ''' Reads the active project, with its tasks, from Project Server into ProjectManager, which
+    ''' btnScan takes the owner and the task table from.
+    ''' </summary>
+    Private Sub LoadDataFromPwa()
+        Try
+            ProjectManager = ProjTool.Program.projectSvc.ReadProject(New Guid(GlobalData.getProjectGuid), ProjTool.ProjectWebSvc.DataStoreEnum.WorkingStore)
+        Catch ex As Exception
+            MsgBox("LoadDataFromPwa:" & ex.Message)
+        End Try
+    End Sub
 
 
     ''' <summary>

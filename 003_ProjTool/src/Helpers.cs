@@ -44,6 +44,11 @@ namespace ProjTool
                 return request;
             }
 
+            public static void ClearImpersonationContext()
+            {
+                ContextString = String.Empty;
+            }
+
             public static void SetImpersonationContext(bool isWindowsUser, string userNTAccount, Guid userGuid, Guid trackingGuid, Guid siteId, string lcid)
             {
 
