@@ -116,4 +116,15 @@ Public Class AddinTests
         Assert.False(AddinSettings.TaskDelAlaram)
         f.Close()
     End Sub
+    <Fact>
+    Public Sub ProjectEventAlarmsReturnAtOnceBehindTheLicence()
+        Dim app = StartAddin()
+        GlobalData.BConnected = general.login()
+        Dim deleted As Boolean
+        ' Test has reviewed hours on the server, but the refused licence lets the delete go ahead unasked.
+        Assert.Empty(Answering(Sub() deleted = app.DeleteTask(app.ActiveProject.Tasks(4))))
+        Assert.True(deleted)
+        ThisAddIn.Shutdown()
+    End Sub
+
 End Class
