@@ -3,7 +3,7 @@ Imports Microsoft.Office.Interop.MSProject
 ''' <summary>
 ''' The example host plays Project's part: it opens a project file (the sample project unless one
 ''' is named) in the host stand-in, hands the Application to the add-in's start class and runs
-''' the host window; closing the window shuts the add-in down.
+''' the host window; an add-in's unhandled error is shown, and closing the window shuts the add-in down.
 ''' </summary>
 Module Example
 
@@ -15,6 +15,8 @@ Module Example
         MsProjectTool2007Addin.ThisAddIn.Startup(app)
         Dim window As New HostWindow(app)
         AddHandler window.FormClosing, Sub() MsProjectTool2007Addin.ThisAddIn.Shutdown()
+        ' As Project does, an add-in's unhandled error is shown and the host goes on.
+        AddHandler System.Windows.Forms.Application.ThreadException, Sub(s, e) System.Windows.Forms.MessageBox.Show(e.Exception.Message, "Project")
         System.Windows.Forms.Application.Run(window)
     End Sub
 

@@ -17,7 +17,7 @@ namespace Microsoft.Office.Interop.MSProject
         readonly MenuStrip menu = new MenuStrip();
         readonly ToolStrip tools = new ToolStrip();
         readonly DataGridView tasks, assignments, resources;
-        bool pending;
+        bool pending, closing;
 
         public static void Run(Application app) => System.Windows.Forms.Application.Run(new HostWindow(app));
 
@@ -63,10 +63,12 @@ namespace Microsoft.Office.Interop.MSProject
 
         protected override void OnLoad(EventArgs e) { base.OnLoad(e); Build(); }
 
-        /// <summary>Rebuild once after a burst of changes (the add-in sets many properties in a row).</summary>
+        protected override void OnFormClosing(FormClosingEventArgs e) { closing = true; base.OnFormClosing(e); }
+
+        /// <summary>Rebuild once after a burst of changes (the add-in sets many properties in a row); not once closing.</summary>
         void Later()
         {
-            if (pending || !IsHandleCreated) return;
+            if (pending || closing || !IsHandleCreated) return;
             pending = true;
             BeginInvoke((Action)(() => { pending = false; Build(); }));
         }
