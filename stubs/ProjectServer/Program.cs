@@ -1,5 +1,6 @@
 // Stand-in for Project Server 2007 (its PSI web services) and the maker's update service (SoftwareCheck):
 // answers ProjTool's SOAP 1.1 calls over HTTP on localhost from ProjectServerData.xml, keeping changes in memory.
+// Every call but the two logins and SoftwareCheck needs a signed-in caller (the login cookie).
 using System;
 using System.Collections.Generic;
 using System.Data;
@@ -77,6 +78,7 @@ namespace ProjectServer
                 var call = new Call { Body = req, User = cookie == null ? null : Resources().FirstOrDefault(r => A(r, "login") == cookie.Value) };
                 Func<Call, object> handler;
                 if (!Handlers.TryGetValue(key, out handler)) throw new Fault("GeneralUnhandledException", 42, "Unknown call " + key);
+                if (service != "LoginForms" && service != "LoginWindows" && service != "Service1") Me(call); // only sign-in and updates are open
                 object result = handler(call);
                 if (call.SetCookie != null) ctx.Response.Headers.Add("Set-Cookie", "pwauser=" + call.SetCookie + "; path=/");
                 string method = req.Name.LocalName, ns = req.Name.NamespaceName;

@@ -6,7 +6,7 @@ using Xunit;
 
 namespace ProjTool.Tests
 {
-    /// <summary>The sample data's uids (SPEC sample data, ProjectServerData.xml).</summary>
+    /// <summary>The sample data's uids (ProjectServerData.xml).</summary>
     static class Ids
     {
         public static readonly Guid WebsiteRelaunch = new Guid("6f1e2c3a-0001-4000-8000-000000000001");
@@ -28,14 +28,18 @@ namespace ProjTool.Tests
         public ServerReadTests(ServerFixture server) { this.server = server; server.SignIn(); }
 
         [Fact]
-        public void Login_RightPasswordWorks_WrongPasswordFails_WindowsIsAccepted()
+        public void Login_RightPasswordWorks_WrongPasswordFailsAndReadsAreDenied_WindowsIsAccepted()
         {
             Program.Password = "wrong";
+            Program.ClearImpersonation();
             Assert.False(Program.P12Login());
             Assert.Equal(1, Program.loginStatus);
+            var denied = Assert.Throws<SoapException>(() => project.AdeptReadProjectsList(""));
+            Assert.EndsWith("Error 20010: GeneralSecurityAccessDenied", Program.CatchSoapException(denied));
             Program.Password = "secret";
             Assert.True(Program.P12Login());
             Assert.Equal(0, Program.loginStatus);
+            Assert.Equal(3, project.AdeptReadProjectsList("").Project.Rows.Count);
             Program.IsWindowsAuth = true;
             Assert.True(Program.P12Login());
         }
