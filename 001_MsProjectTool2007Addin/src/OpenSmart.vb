@@ -56,8 +56,8 @@ Public Class OpenSmart
                             ' once for the whole batch.
                             MsgBox("Selected project(s) successfully checked out by: " & Security.Principal.WindowsIdentity.GetCurrent.Name)
                         Else
-                            project.CheckOutProject(pUID, checkInGUID, "Checked out by:" & My.Settings.UName)
-                            MsgBox("Selected project(s) successfully checked out by: " & My.Settings.UName)
+                            project.CheckOutProject(pUID, checkInGUID, "Checked out by:" & My.Settings.ProjectUserName)
+                            MsgBox("Selected project(s) successfully checked out by: " & My.Settings.ProjectUserName)
                         End If
 
                     Catch ex As System.Web.Services.Protocols.SoapException
@@ -86,7 +86,7 @@ Public Class OpenSmart
                 If CBool(dgProjList.Rows(i).Cells(GridCells.CheckBox).Value) = True Then
                     ok = False
                     Try
-                        Program.projectSvc.QueueCheckInProject(Guid.NewGuid, New Guid(dgProjList.Rows(i).Cells(GridCells.PROJ_UID).Value.ToString), True, Guid.NewGuid, "Checked in by:" & My.Settings.UName)
+                        Program.projectSvc.QueueCheckInProject(Guid.NewGuid, New Guid(dgProjList.Rows(i).Cells(GridCells.PROJ_UID).Value.ToString), True, Guid.NewGuid, "Checked in by:" & My.Settings.ProjectUserName)
                     Catch ex As System.Web.Services.Protocols.SoapException
                         checkinCount = True
                         sError = sError & dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString & vbCrLf

@@ -16,7 +16,12 @@ Public Class ReportViewer
         ReportGrid.Dock = DockStyle.Fill
         ReportGrid.ReadOnly = True
         ReportGrid.AllowUserToAddRows = False
-        ReportGrid.DataSource = ReportSet.CreateSimpleList()
         Me.Controls.Add(ReportGrid)
+        ReportGrid.DataSource = ReportSet.CreateSimpleList()
+        ' each shown column is headed by the report column it holds; the table's other columns are hidden
+        For i As Integer = 0 To ReportGrid.Columns.Count - 1
+            ReportGrid.Columns(i).Visible = i < ReportSet.ReportColomns.Count
+            If ReportGrid.Columns(i).Visible Then ReportGrid.Columns(i).HeaderText = ReportSet.ReportColomns(i).name
+        Next
     End Sub
 End Class

@@ -81,7 +81,6 @@ Public Module AddinTestHelpers
             .TemplateName = ""
             .TemplateLUName = ""
             .ScanFilter = ""
-            .UName = "Anna Berg"
             .MsProjectTool2007Addin_dk_selrolia_adeptwebservice_Service1 = UpdateUrl
             .Save()
         End With

@@ -75,12 +75,15 @@ Public Class OpenSmartTests
 
     <Fact>
     Public Sub ChecksOutAndInAndNamesWhatWasRefused()
+        AddinSettings.ProjectUserName = "bo"
+        Assert.True(general.login())
         Using f = Opened()
             Tick(f, "Data Migration") : Tick(f, "Office Move")
             Dim seen = Answering(Sub() f.Button3.PerformClick(), "Yes", "OK", "OK")
+            Assert.Equal("Selected project(s) successfully checked out by: bo", seen(1).Text)
             Assert.Contains("could not be checkedout", seen.Last().Text)
             Assert.Contains("Office Move", seen.Last().Text)
-            Assert.Equal("Anna Berg", Row(f, "Data Migration").Cells(4).Value)
+            Assert.Equal("Bo Lund", Row(f, "Data Migration").Cells(4).Value)
             Assert.Equal(Color.Gray, Row(f, "Data Migration").DefaultCellStyle.ForeColor)
 
             Tick(f, "Data Migration")

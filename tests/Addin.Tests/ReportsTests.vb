@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Imports MsProjectTool2007Addin
 
 ''' <summary>
-''' Reports (issue 8): report columns picked per area, ordered, saved as layouts beside the add-in
+''' Reports: report columns picked per area, ordered, saved as layouts beside the add-in
 ''' (here a temporary folder), listed, loaded, deleted, and shown.
 ''' </summary>
 Public Class ReportsTests
@@ -82,12 +82,16 @@ Public Class ReportsTests
             Add(f, 2, "Name")
             Add(f, 2, "Start")
             Dim table As DataTable = Nothing
+            Dim headers As String() = Nothing
             Dim seen = Answering(Sub() f.Button1.PerformClick(),
                                  New Action(Of Form)(Sub(v)
-                                                         table = CType(FindControls(Of DataGridView)(v).Single().DataSource, DataTable)
+                                                         Dim grid = FindControls(Of DataGridView)(v).Single()
+                                                         table = CType(grid.DataSource, DataTable)
+                                                         headers = grid.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible).Select(Function(c) c.HeaderText).ToArray()
                                                          v.Close()
                                                      End Sub))
             Assert.Equal("illigal.rdlc", seen.Single().Title)
+            Assert.Equal({"Name", "Start"}, headers)
             Dim tasks = GlobalData.objmsp.CurrProject.ActiveProject.Tasks
             Assert.Equal(tasks.Count, table.Rows.Count)
             For i = 1 To tasks.Count
