@@ -1,6 +1,6 @@
 // Stand-in for MS Project 2007's object model (Microsoft.Office.Interop.MSProject): the project, its tasks,
-// resources, assignments and timescaled values, read from and saved to a small XML file (see host-api
-// in the README). Only the members the add-in calls. Work values are minutes, as in Project.
+// resources, assignments and timescaled values, read from and saved to a small XML file (the README's
+// stand-ins part). Only the members the add-in calls. Work values are minutes, as in Project.
 using System;
 using System.Collections;
 using System.Collections.Generic;

@@ -2,7 +2,7 @@ Imports MsProjectTool2007Addin
 Imports Microsoft.Office.Core
 Imports MSPro = Microsoft.Office.Interop.MSProject
 
-''' <summary>Issue 5: start-up and shutdown, the licence gate, Settings, Check for Updates, Workspace Templates, Alerts.</summary>
+''' <summary>Start-up and shutdown, the licence gate, Settings, Check for Updates, Workspace Templates, Alerts.</summary>
 Public Class AddinTests
 
     Private Shared Function Items(bar As CommandBarControls) As List(Of CommandBarControl)
@@ -116,6 +116,26 @@ Public Class AddinTests
         Assert.False(AddinSettings.TaskDelAlaram)
         f.Close()
     End Sub
+    <Fact>
+    Public Sub SendFeedBackAndTellAFriendAskForWhatIsMissingAndStayOpen()
+        Dim app = StartAddin()
+        Dim stayedOpen As New List(Of Boolean)
+        ' Presses Send on the dialog the menu opened (after fill), notes whether it stayed open, then closes it.
+        Dim sending = Function(fill As Action(Of Form)) CType(Sub(d As Form) d.BeginInvoke(Sub()
+                                                                                                fill(d)
+                                                                                                Press(d, "Send")
+                                                                                                stayedOpen.Add(d.Visible)
+                                                                                                d.Close()
+                                                                                            End Sub), Action(Of Form))
+        Dim feedback = Items(AdeptMenu(app).Controls).First(Function(c) c.Caption = "Send Feed Back")
+        Dim seen = Answering(Sub() feedback.Execute(), sending(Sub(d) CType(d, Feedback).txtMessage.Text = " "), "OK")
+        Dim tellAFriend = CType(AdeptMenu(app).Controls(10), CommandBarPopup).Controls(1)
+        seen.AddRange(Answering(Sub() tellAFriend.Execute(), sending(Sub(d) CType(d, Tellafriend).txtEmail.Text = "bo@example.org"), "OK"))
+        Assert.Equal({"Send Feed Back", "Please write your feedback first.", "Tell a Friend", "Please fill in your friend's e-mail and your name."}, seen.Select(Function(x) x.Text))
+        Assert.Equal({True, True}, stayedOpen)
+        ThisAddIn.Shutdown()
+    End Sub
+
     <Fact>
     Public Sub ProjectEventAlarmsReturnAtOnceBehindTheLicence()
         Dim app = StartAddin()

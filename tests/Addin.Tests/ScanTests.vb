@@ -3,7 +3,7 @@ Imports C1.Win.C1FlexGrid
 Imports MsProjectTool2007Addin
 
 ''' <summary>
-''' Scan Project (issue 7), opened directly behind the licence with the sample project active and
+''' Scan Project, opened directly behind the licence with the sample project active and
 ''' connected to the stand-in server: Design's actuals match the approved timesheet, Build's don't.
 ''' </summary>
 Public Class ScanTests
