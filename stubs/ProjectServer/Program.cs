@@ -78,7 +78,7 @@ namespace ProjectServer
                 var call = new Call { Body = req, User = cookie == null ? null : Resources().FirstOrDefault(r => A(r, "login") == cookie.Value) };
                 Func<Call, object> handler;
                 if (!Handlers.TryGetValue(key, out handler)) throw new Fault("GeneralUnhandledException", 42, "Unknown call " + key);
-                if (service != "LoginForms" && service != "LoginWindows" && service != "Service1") Me(call); // only sign-in and updates are open
+                if (service != "LoginForms" && service != "LoginWindows" && service != "Service1") Me(call);
                 object result = handler(call);
                 if (call.SetCookie != null) ctx.Response.Headers.Add("Set-Cookie", "pwauser=" + call.SetCookie + "; path=/");
                 string method = req.Name.LocalName, ns = req.Name.NamespaceName;
