@@ -116,12 +116,13 @@ Public Class CustomFields
 
 
             'Open the file
-            Dim helpProcess As New Process
-            helpProcess.StartInfo.FileName = helpPath
-            ' The shell opens the PDF with its associated viewer.
-            helpProcess.StartInfo.UseShellExecute = True
-            helpProcess.StartInfo.RedirectStandardOutput = False
-            helpProcess.Start()
+            Using helpProcess As New Process
+                helpProcess.StartInfo.FileName = helpPath
+                ' The shell opens the PDF with its associated viewer.
+                helpProcess.StartInfo.UseShellExecute = True
+                helpProcess.StartInfo.RedirectStandardOutput = False
+                helpProcess.Start()
+            End Using
         Catch ex As Exception
             MsgBox("Error:" & ex.Message, MsgBoxStyle.Critical)
         End Try

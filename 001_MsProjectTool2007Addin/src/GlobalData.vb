@@ -288,9 +288,8 @@ Module GlobalData
             timeReportList = ProjTool.AdeptTimeSheet.ApprovedPWAData(rGUID, SiteName, taskGuid, DateAdd(DateInterval.Day, -14, start), DateAdd(DateInterval.Day, 14, Finish))
 
             For Each PWAdataRow As ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow() In timeReportList
-                ' A Nothing entry leaves through Exit Try, which also skips the division below, so
-                ' the totals come back undivided and hold only the rows summed before that entry.
-                If IsNothing(PWAdataRow) Then Exit Try
+                ' A Nothing entry is passed over.
+                If IsNothing(PWAdataRow) Then Continue For
                 For Each row As ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow In PWAdataRow
                     Dim rws As ProjTool.TimeSheetWebSvc.TimesheetDataSet.ActualsRow() = row.GetActualsRows
                     For Each r As ProjTool.TimeSheetWebSvc.TimesheetDataSet.ActualsRow In rws
@@ -322,8 +321,10 @@ Module GlobalData
             ' If no resource matches @ResEUID, the subquery yields NULL and WRES_ID is set to
             ' NULL.
             Dim sql As String = "update MSP_WEB_PROJECTS set WRES_ID = (SELECT WRES_ID from MSP_WEB_RESOURCES where RES_EUID= @ResEUID) WHERE PROJ_ID=@ProjectID"
-            Call OpenConnection()
+            ' In transaction mode the open connection and its pending Transaction are used.
+            If Not bTransactionEnabled Then Call OpenConnection()
             Dim cmdDb As New SqlCommand(sql, cnDB)
+            If bTransactionEnabled Then cmdDb.Transaction = Transaction
             cmdDb.Parameters.AddWithValue("@ResEUID", ResEUID)
             cmdDb.Parameters.AddWithValue("@ProjectID", projectID)
             cmdDb.ExecuteNonQuery()
@@ -467,7 +468,7 @@ Module GlobalData
         " a.WPROJ_ID = p.WPROJ_ID and " & _
         "  a.WASSN_ID = w.WASSN_ID and " & _
         "  r.WRES_ID = a.WRES_ID and WASSN_DELETED_IN_PROJ=0 and p.PROJ_ID= " & DBUniqeID & _
-        " and   w.WWORK_TYPE <>0 and   ('" & start.Year & Microsoft.VisualBasic.IIf(start.Month < 10, "0" & start.Month, start.Month) & Microsoft.VisualBasic.IIf(start.Day < 10, "0" & start.Day, start.Day) & "' <= WWORK_FINISH or '" & finish.Year & Microsoft.VisualBasic.IIf(finish.Month < 10, "0" & finish.Month, finish.Month) & Microsoft.VisualBasic.IIf(finish.Day < 10, "0" & finish.Day, finish.Day) & "'>= WWORK_START) "
+        " and   w.WWORK_TYPE <>0 and   ('" & start.Year & Microsoft.VisualBasic.IIf(start.Month < 10, "0" & start.Month, start.Month) & Microsoft.VisualBasic.IIf(start.Day < 10, "0" & start.Day, start.Day) & "' <= WWORK_FINISH and '" & finish.Year & Microsoft.VisualBasic.IIf(finish.Month < 10, "0" & finish.Month, finish.Month) & Microsoft.VisualBasic.IIf(finish.Day < 10, "0" & finish.Day, finish.Day) & "'>= WWORK_START) "
         ' A zero TaskUIID or RES_UIID adds no filter.
         If TaskUIID > 0 Then
             k = k & " and Task_ID=" & TaskUIID
@@ -482,7 +483,7 @@ Module GlobalData
     Friend Function getTimephasedatainMSP(ByVal wField As String, ByVal Proj_ID As Integer, ByVal Task_UID As Integer, ByVal RES_UID As Integer, ByVal sDate As Date, ByVal fDate As Date) As String
         Dim sql As String = "select  " & wField & ",AssignmentTimeStart from msp_Assignments inner join MSP_VIEW_PROJ_ASSN_TP_BY_DAY on proj_ID=ProjectUniqueID and AssignmentUniqueID=ASSN_UID "
         sql = sql & " where task_UID=" & Task_UID & " and msp_Assignments.RES_UID=(select RES_UID from MSP_resources where res_ID =" & RES_UID & " and proj_ID=" & Proj_ID & ")   and proj_ID= " & Proj_ID
-        sql = sql & " and (AssignmentTimeStart>='" & sDate.Year & Microsoft.VisualBasic.IIf(sDate.Month < 10, "0" & sDate.Month, sDate.Month) & Microsoft.VisualBasic.IIf(sDate.Day < 10, "0" & sDate.Day, sDate.Day) & "' or AssignmentTimeFinish <='" & fDate.Year & Microsoft.VisualBasic.IIf(fDate.Month < 10, "0" & fDate.Month, fDate.Month) & Microsoft.VisualBasic.IIf(fDate.Day < 10, "0" & fDate.Day, fDate.Day) & "')"
+        sql = sql & " and (AssignmentTimeStart>='" & sDate.Year & Microsoft.VisualBasic.IIf(sDate.Month < 10, "0" & sDate.Month, sDate.Month) & Microsoft.VisualBasic.IIf(sDate.Day < 10, "0" & sDate.Day, sDate.Day) & "' and AssignmentTimeFinish <='" & fDate.Year & Microsoft.VisualBasic.IIf(fDate.Month < 10, "0" & fDate.Month, fDate.Month) & Microsoft.VisualBasic.IIf(fDate.Day < 10, "0" & fDate.Day, fDate.Day) & "')"
         If System.Diagnostics.EventLog.Exists(strProgram) = False Then
             System.Diagnostics.EventLog.CreateEventSource(strProgram, strProgram)
         End If

@@ -383,7 +383,8 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
             With Me.CurrProject
                 n = .CommandBars("Menu Bar").Controls.Count
 
-                For count = 1 To n
+                ' From the last to the first, so a delete does not shift the controls still to come.
+                For count = n To 1 Step -1
                     c = .CommandBars("Menu Bar").Controls(count)
 
                     If c.Caption = "Adept Tool" Then
@@ -511,6 +512,7 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
             ' Server rather than from disk. Only a Yes result from the dialog opens anything.
             If s = True Then objmsp.CurrProject.FileOpen("<>\" & OpenSm.OpenProjectName)
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub

@@ -187,7 +187,7 @@ Public Class OpenSmart
                         ' distinct owner name. iLoaded becomes True only after
                         ' OpenSmart_Load finishes that first load.
                         If iLoaded = False Then
-                            If (projectOwnerName <> "" And pmList.FindString(projectOwnerName) < 0) Then
+                            If (projectOwnerName <> "" And pmList.FindStringExact(projectOwnerName) < 0) Then
                                 pmList.Items.Add(projectOwnerName)
                             End If
                         End If
@@ -247,7 +247,8 @@ Public Class OpenSmart
 
             End If
         Catch ex As Exception
-
+            Me.Cursor = Cursors.Default
+            MsgBox("OpenSmart:loadProject:Error:" & ex.Message)
         End Try
     End Sub
 
@@ -334,6 +335,8 @@ Public Class OpenSmart
             For i As Integer = 0 To dgProjList.RowCount - 1
                 If dgProjList.Rows(i).Selected = True Then
                     selectedproject = dgProjList.Rows(i).Cells(1).Value.ToString
+                    ' Only a regular project opens; the type of any other is handed back.
+                    If dgProjList.Rows(i).Cells(3).Value.ToString <> "Regular Project" Then type = dgProjList.Rows(i).Cells(3).Value.ToString
                 End If
             Next
         Else
@@ -347,7 +350,8 @@ Public Class OpenSmart
         Dim senderGrid As DataGridView = DirectCast(sender, DataGridView)
         Dim ht As DataGridView.HitTestInfo = dgProjList.HitTest(e.X, e.Y)
 
-        If e.Button = Windows.Forms.MouseButtons.Left Then
+        ' Only a double-click on a cell opens anything; a header or the empty area has no row.
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso ht.Type = DataGridViewHitTestType.Cell Then
             dgProjList.CurrentCell = dgProjList.Rows(ht.RowIndex).Cells(ht.ColumnIndex)
             ' Column 2 holds the workspace URL, which is opened with the default shell handler. A
             ' double-click on any other column opens the project.
@@ -433,6 +437,7 @@ Public Class OpenSmart
                     End If
 
                 Catch sEx As System.Web.Services.Protocols.SoapException
+                    MsgBox(Program.CatchSoapException(sEx))
                 Finally
                     loadProject(True)
                     Me.Cursor = Cursors.Default
@@ -598,19 +603,19 @@ Public Class OpenSmart
                             .Cells(5).Value = projWssInfoRow.PROJECT_ISSUES_URL
                         End With
                     Next
-                    If selected Then
-                        SplitContainer1.Panel2Collapsed = False
-                        ' Collapsing Panel1 shows the detail pane in place of the project list.
-                        SplitContainer1.Panel1Collapsed = True
-                    Else
-                        MsgBox("Select 1 or more project to view..", MsgBoxStyle.Exclamation, "Selection error")
-                    End If
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
             End If
 
         Next
+        If selected Then
+            SplitContainer1.Panel2Collapsed = False
+            ' Collapsing Panel1 shows the detail pane in place of the project list.
+            SplitContainer1.Panel1Collapsed = True
+        Else
+            MsgBox("Select 1 or more project to view..", MsgBoxStyle.Exclamation, "Selection error")
+        End If
 
     End Sub
 
@@ -630,7 +635,7 @@ Public Class OpenSmart
         Dim col As Integer = 0
         Dim ht As DataGridView.HitTestInfo = DataGridDetail.HitTest(e.X, e.Y)
 
-        If e.Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso ht.Type = DataGridViewHitTestType.Cell Then
             DataGridDetail.CurrentCell = DataGridDetail.Rows(ht.RowIndex).Cells(ht.ColumnIndex)
             ' Columns above 1 are the workspace, risks, documents and issues links.
             If DataGridDetail.CurrentCell.ColumnIndex > 1 Then

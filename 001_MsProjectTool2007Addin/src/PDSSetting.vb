@@ -7,20 +7,20 @@ Public Class PDSSetting
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Me.DialogResult = Windows.Forms.DialogResult.OK
-
             'save the settings
             My.Settings.ProjectURL = URLName.Text
             My.Settings.ProjectUserName = dbName.Text
-            My.Settings.ProjectPassword = dbPassword.Text
+            My.Settings.ProjectPassword = ProtectPassword(dbPassword.Text)
             My.Settings.ProjectTrusted = useTrusted.Checked
 
             My.Settings.Save()
 
             Cursor = Cursors.WaitCursor
 
+            ' The dialog answers OK only once the login has worked; else it stays open.
             If general.login Then
                 Me.Cursor = Cursors.Default
+                Me.DialogResult = Windows.Forms.DialogResult.OK
                 Close()
             End If
 
@@ -36,7 +36,7 @@ Public Class PDSSetting
         Try
             URLName.Text = My.Settings.ProjectURL
             dbName.Text = My.Settings.ProjectUserName
-            dbPassword.Text = My.Settings.ProjectPassword
+            dbPassword.Text = SavedPassword()
             useTrusted.Checked = My.Settings.ProjectTrusted
 
             'set default value for url name

@@ -516,8 +516,7 @@ Public Class Reports
   End Sub
 
   ''' <summary>
-  ''' This usually holds a 0-based index into selectlist. AfterEdit briefly stores a 1-based
-  ''' position in it.
+  ''' A 0-based index into selectlist.
   ''' </summary>
   Private selectedID As Integer = 0
   Private Sub moveup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles moveup.Click
@@ -578,19 +577,21 @@ Public Class Reports
   Private Sub C1FlexReport_AfterEdit(ByVal sender As Object, ByVal e As C1.Win.C1FlexGrid.RowColEventArgs) Handles C1FlexReport.AfterEdit
     Try
 
-      ' Column 0 holds the 1-based position written by UpdateGrid. When the edited row is ticked,
-      ' every other row is unticked, so at most one row stays selected.
+      ' Column 0 holds the 1-based position written by UpdateGrid, one more than the 0-based
+      ' selectedID. When the edited row is ticked, every other row is unticked, so at most one row
+      ' stays selected.
       Dim sel As Boolean = CType(C1FlexReport.GetData(e.Row, "Select"), Boolean)
       If sel Then
-        selectedID = CInt(C1FlexReport(e.Row, 0))
+        selectedID = CInt(C1FlexReport(e.Row, 0)) - 1
       End If
+      ' An edited filter date is kept in selectlist, which the grid is rebuilt from.
+      selectlist(e.Row - 1).FromDate = CStr(C1FlexReport(e.Row, 5))
+      selectlist(e.Row - 1).ToDate = CStr(C1FlexReport(e.Row, 6))
       For di As Integer = 1 To C1FlexReport.Rows.Count - 1
-        If selectedID <> CInt(C1FlexReport(di, 0)) Then
+        If selectedID + 1 <> CInt(C1FlexReport(di, 0)) Then
           C1FlexReport(di, "Select") = False
         End If
       Next
-      ' This recomputes selectedID as a 0-based list index, replacing the 1-based value taken from
-      ' column 0.
       setButtonEnabled()
     Catch ex As Exception
       MsgBox("C1FlexReport_AfterEdit" & ex.Message, MsgBoxStyle.Critical, "Error")
@@ -627,8 +628,8 @@ Public Class Reports
 
   Public Sub UpdateGrid()
 
-    ' SetupGrid clears the grid, so selectlist is the only source of the rows. Ticks and any grid
-    ' edits not stored in selectlist are lost on every call.
+    ' SetupGrid clears the grid, so selectlist is the only source of the rows. Ticks are lost on
+    ' every call.
     SetupGrid()
     Dim c As Integer = 0
 
@@ -710,6 +711,8 @@ Public Class Reports
   End Sub
 
   Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+    ' With no report selected there is nothing to delete.
+    If Me.ReportList.SelectedRows.Count = 0 Then Exit Sub
     If MsgBox("Are you sure you want to delete the report" & Me.ReportList.SelectedRows(0).Cells(0).Value.ToString & " ?", MsgBoxStyle.YesNo, "Deleting..") = MsgBoxResult.Yes Then
       Try
         ' Same name-plus-"aro" rule as in loadReportToGrid.

@@ -292,9 +292,8 @@ Public Class Scan
                 If chbaow.Checked Or chbaowp.Checked Then
                     If taskRows.Length = 1 Then
                         ' With the work filters off the PWA values were never read, so overtime
-                        ' shows 0 rather than -1.
-                        If pwaOvt < 0 Then pwaOvt = 0
-                        ScanItems(col) = pwaOvt
+                        ' shows 0 while pwaOvt stays -1.
+                        ScanItems(col) = Math.Max(pwaOvt, 0)
                         col += 1
                     Else
                         ScanItems(col) = "#ERR"
@@ -339,7 +338,7 @@ Public Class Scan
                     col += 1
                     ScanItems(col) = Math.Round(tsHours, 2)
                     col += 1
-                    errWorkProt = ErrorCheck(errorType, taskHours, tsHours, resHours, ts, "Act. Work Prot", pwaWork)
+                    errWorkProt = ErrorCheck(errorType, tsHours, taskHours, resHours, ts, "Act. Work Prot", pwaWork)
                     If errWorkProt.Length > 0 Then
                         hasError = True
                         errorText = errorText & errWorkProt & vbCrLf
@@ -357,8 +356,8 @@ Public Class Scan
                     End If
                 End If
 
-                If chbaw.Checked Then
-                    If pwaOvt = -1 Then pwaOvt = 0
+                ' Skipped while the PWA hours are not read (-1): the task is not on the server once.
+                If chbaw.Checked And pwaWork > -1 Then
                     ' Project's Actual Work includes actual overtime, so PWA regular plus overtime
                     ' hours are compared against it. The comparison is exact, unlike the rounded
                     ' ones in ErrorCheck, and runs only while connected to Project Server.
@@ -427,8 +426,8 @@ Public Class Scan
                 End If
 
                 If chbaow.Checked Then
-                    ' A pwaOvt still at -1 here means the PWA values were not read and the Act.
-                    ' Work check was off. The overtime comparison is then skipped.
+                    ' A pwaOvt still at -1 here means the PWA values were not read. The overtime
+                    ' comparison is then skipped.
                     If taskHours <> pwaOvt And pwaOvt > -1 And GlobalData.BConnected Then
                         hasError = True
                         If errorType = 0 Then errorType = 2
@@ -808,13 +807,13 @@ Public Class Scan
 
                             Dim ds As Date = DateAdd(DateInterval.Day, c1, s)
                             Dim df As Date = DateAdd(DateInterval.Day, c1 + 6, s)
-                            ' The first ten characters of this header must stay a parseable date
-                            ' for the week's first day, because addHourstoArray and
+                            ' The first ten characters of this header, the week's first day as
+                            ' yyyy-MM-dd in any locale, must stay a parseable date, because addHourstoArray and
                             ' FixCopyFromPwatoTimeScale read them back with Substring(0, 10) and
                             ' CDate. All seven columns of a week get the same text, so merging
                             ' draws one banner, and the first matching column is always the week's
                             ' first day.
-                            .Item(0, startrow + c1 + q) = String.Concat(ds.ToString.Substring(0, 10), "    -    ", df.ToString.Substring(0, 10))
+                            .Item(0, startrow + c1 + q) = String.Concat(ds.ToString("yyyy-MM-dd"), "    -    ", df.ToString("yyyy-MM-dd"))
                             daykut = DateAdd(DateInterval.Day, (c1 + q), s)
                             ' With the default Sunday week start, DatePart returns 1 for Sunday
                             ' and 7 for Saturday, so those are the weekend columns shaded below.
@@ -1413,7 +1412,7 @@ Public Class Scan
 
             Aworktaskprogress.Maximum = wvalues.Count - 1
             Dim exCount As Integer = 0
-            For m As Integer = 0 To wvalues.Count
+            For m As Integer = 1 To wvalues.Count
                 Dim w As TimeScaleValue = wvalues(m)
                 boo = True
                 exCount = 0
@@ -1473,7 +1472,7 @@ Public Class Scan
             Dim boo As Boolean = True
             Dim copyMax As Integer = 100
 
-            For i As Integer = 0 To ws.Count
+            For i As Integer = 1 To ws.Count
                 Dim w As TimeScaleValue = ws(i)
                 q = 0
                 boo = True
@@ -1594,12 +1593,11 @@ Public Class Scan
                                         cpyres = CopyToTimeScaleData(relateda, wDate, tmstr, PjAssignmentTimescaledData.pjAssignmentTimescaledActualOvertimeWorkProtected)
                                     End If
 
-
-                                    If Not cpyres Then
-                                        Exit Function
-                                    End If
-
                             End Select
+
+                            If Not cpyres Then
+                                Exit Function
+                            End If
 
                         Next
 
@@ -1608,9 +1606,9 @@ Public Class Scan
 
                 End If
             Next
-
+            Return True
         Catch ex As Exception
-
+            MsgBox("FixCopyFromPwatoTimeScale:" & ex.Message)
         End Try
 
 
@@ -1675,18 +1673,21 @@ Public Class Scan
             Me.btnScan.Enabled = False
             Me.Cursor = Cursors.WaitCursor
 
+            ' A copy that fails has told its error; then nothing is said to be copied or saved.
+            Dim copied As Boolean = True
             If chbaw.Checked Then
 
-                FixCopyFromPwatoTimeScale("PWA", False)
+                copied = FixCopyFromPwatoTimeScale("PWA", False)
             End If
             If chbaow.Checked Then
 
-                FixCopyFromPwatoTimeScale("PWA ovt.", False)
+                copied = FixCopyFromPwatoTimeScale("PWA ovt.", False) And copied
             End If
 
             Me.Cursor = Cursors.Default
 
-            Dim answer As MsgBoxResult = MsgBox("All hours have been copied from PWA to Project. Do you want to save your changes ? ", MsgBoxStyle.YesNo)
+            Dim answer As MsgBoxResult = MsgBoxResult.No
+            If copied Then answer = MsgBox("All hours have been copied from PWA to Project. Do you want to save your changes ? ", MsgBoxStyle.YesNo)
             If answer = MsgBoxResult.Yes Then
                 If objmsp.CurrProject.FileSave() Then
                     MsgBox("Saved..")

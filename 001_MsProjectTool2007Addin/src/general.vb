@@ -12,7 +12,7 @@ Module general
         Try
             ProjTool.Program.ProjectServerUrl = My.Settings.ProjectURL
             ProjTool.Program.UserName = My.Settings.ProjectUserName
-            ProjTool.Program.Password = My.Settings.ProjectPassword
+            ProjTool.Program.Password = SavedPassword()
             ProjTool.Program.IsWindowsAuth = My.Settings.ProjectTrusted
             My.Settings.ProjectURL = ProjTool.Program.SetPortforWindows(My.Settings.ProjectURL)
             ProjTool.Program.ClearImpersonation()
@@ -24,6 +24,20 @@ Module general
 
 
     End Function
+    ''' <summary>The password as saved in the user settings: protected for the current Windows user.</summary>
+    Friend Function ProtectPassword(ByVal password As String) As String
+        Return Convert.ToBase64String(Security.Cryptography.ProtectedData.Protect(Text.Encoding.UTF8.GetBytes(password), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser))
+    End Function
+
+    ''' <summary>The saved password in plain text; one saved before it was protected is read as it stands.</summary>
+    Friend Function SavedPassword() As String
+        Try
+            Return Text.Encoding.UTF8.GetString(Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(My.Settings.ProjectPassword), Nothing, Security.Cryptography.DataProtectionScope.CurrentUser))
+        Catch ex As Exception
+            Return My.Settings.ProjectPassword
+        End Try
+    End Function
+
     Friend Function checksoftware() As Boolean
         checksoftware = True
 
@@ -50,7 +64,9 @@ Module general
     Function readLoad(ByVal backgrond As Boolean) As DialogResult
         readLoad = DialogResult.OK
         Try
+            ' Offline there is nothing to connect to, so a caller waiting for the connection stops.
             If Not GlobalData.Projectisonline Then
+                readLoad = DialogResult.Cancel
                 Exit Function
             End If
 

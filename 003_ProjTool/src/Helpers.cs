@@ -163,12 +163,14 @@ namespace ProjTool
                     }
                     catch (Exception ex)
                     {
+                        MessageBox.Show(ex.Message);
                     }
 
                 }//End for
             }
             catch (Exception ex)
             {
+                MessageBox.Show(ex.Message);
             }
 
             return line;
@@ -224,6 +226,7 @@ namespace ProjTool
                     }
                     catch (Exception ex)
                     {
+                        MessageBox.Show(ex.Message);
                     }//End try-catch
 
                 }//End for

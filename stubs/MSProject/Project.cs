@@ -21,13 +21,13 @@ namespace Microsoft.Office.Interop.MSProject
 
     public interface _IProjectDoc { string Name { get; } string ServerURL { get; } }
 
-    /// <summary>1-based collection; an index outside 1..Count gives null (Nothing).</summary>
+    /// <summary>1-based collection; a blank task row is null (Nothing), an index outside 1..Count throws as in Project.</summary>
     public class PjCollection<T> : IEnumerable where T : class
     {
         internal readonly List<T> items;
         internal PjCollection(IEnumerable<T> items) { this.items = items.ToList(); }
         public int Count => items.Count;
-        public T this[int Index] => Index >= 1 && Index <= items.Count ? items[Index - 1] : null;
+        public T this[int Index] => Index >= 1 && Index <= items.Count ? items[Index - 1] : throw new ArgumentException("The argument value is not valid.");
         public IEnumerator GetEnumerator() => items.GetEnumerator();
     }
     public class Tasks : PjCollection<Task> { internal Tasks(IEnumerable<Task> t) : base(t) { } }

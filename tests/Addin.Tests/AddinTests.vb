@@ -60,14 +60,22 @@ Public Class AddinTests
         f.dbPassword.Text = "wrong"
         f.Button1.PerformClick()
         Assert.True(f.Visible)
+        ' a modal dialog closes once its DialogResult is set: a failed login leaves it unset
+        Assert.Equal(DialogResult.None, f.DialogResult)
         Assert.Equal(1, ProjTool.Program.loginStatus)
         f.dbPassword.Text = "secret"
         f.Button1.PerformClick()
         Assert.False(f.Visible)
+        Assert.Equal(DialogResult.OK, f.DialogResult)
         Assert.Equal(0, ProjTool.Program.loginStatus)
         AddinSettings.Reload()
-        Assert.Equal("secret", AddinSettings.ProjectPassword)
+        Assert.DoesNotContain("secret", AddinSettings.ProjectPassword)
         Assert.Equal(ServerUrl, AddinSettings.ProjectURL)
+        Assert.True(general.login())
+        Dim again As New PDSSetting
+        again.Show()
+        Assert.Equal("secret", again.dbPassword.Text)
+        again.Close()
     End Sub
 
     <Fact>
@@ -115,6 +123,12 @@ Public Class AddinTests
         AddinSettings.Reload()
         Assert.False(AddinSettings.TaskDelAlaram)
         f.Close()
+        ' offline and not connected, the form closes instead of waiting for a connection
+        GlobalData.BConnected = False
+        GlobalData.Projectisonline = False
+        Dim offline As New Tools
+        offline.Show()
+        Assert.False(offline.Visible)
     End Sub
     <Fact>
     Public Sub SendFeedBackAndTellAFriendAskForWhatIsMissingAndStayOpen()

@@ -55,6 +55,12 @@ Public Class OpenSmartTests
             Assert.Equal({"Office Move"}, Names(f))
             f.pmList.SelectedIndex = 0 : f.searchbox.Text = "MIGR" : f.Button1.PerformClick()
             Assert.Equal({"Data Migration"}, Names(f))
+            ' signed out (a failed login), the refresh tells the server's refusal
+            AddinSettings.ProjectPassword = "wrong"
+            Assert.False(general.login())
+            Dim seen = Answering(Sub() f.Button1.PerformClick(), "OK")
+            Assert.StartsWith("OpenSmart:loadProject:Error:", seen.Single().Text)
+            Assert.Equal(Cursors.Default, f.Cursor)
         End Using
     End Sub
 
@@ -132,6 +138,11 @@ Public Class OpenSmartTests
                 Tick(f, "Website Relaunch")
                 Answering(Sub() f.Button4.PerformClick(), Deleting(True, False))
                 Assert.DoesNotContain("Website Relaunch", Names(f))
+                ' Office Move is checked out by Bo: the server refuses, and the refusal is shown
+                Tick(f, "Office Move")
+                Dim seen = Answering(Sub() f.Button4.PerformClick(), Deleting(True, False), "OK")
+                Assert.Contains("Error", seen.Last().Text)
+                Assert.Contains("Office Move", Names(f))
             End Using
         Finally
             FreshServer()
@@ -187,6 +198,11 @@ Public Class OpenSmartTests
             Dim cell = f.dgProjList.GetCellDisplayRectangle(1, 0, False)
             GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.dgProjList, {New MouseEventArgs(MouseButtons.Right, 1, cell.X + 5, cell.Y + 5, 0)})
             Assert.Equal(f.dgProjList.Rows(0).Cells(1).Value, Clipboard.GetText())
+            ' a double-click on a header opens nothing
+            Dim doubleClick = GetType(Control).GetMethod("OnMouseDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+            doubleClick.Invoke(f.dgProjList, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+            doubleClick.Invoke(f.DataGridDetail, {New MouseEventArgs(MouseButtons.Left, 2, 1, 1, 0)})
+            Assert.Equal(DialogResult.None, f.DialogResult)
         End Using
     End Sub
 End Class

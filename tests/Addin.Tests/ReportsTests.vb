@@ -33,6 +33,8 @@ Public Class ReportsTests
     Public Sub ColumnsAreAddedOrderedDeletedAndLayoutsSavedListedLoadedDeleted()
         Dim f = OpenReports()
         Try
+            ' with no report saved, Delete has nothing to delete
+            Assert.Empty(Answering(Sub() f.Button2.PerformClick()))
             f.TabControl1.SelectedTab = f.TabPage1
             Add(f, 0, "Name")
             Add(f, 2, "Start")
@@ -40,11 +42,17 @@ Public Class ReportsTests
             Add(f, 0, "Author")
             Assert.Equal({"Project/Name", "Tasks/Start", "Project/Author"}, Layout(f))
             Dim g = FindControls(Of C1FlexGrid)(f).Single(Function(x) x.Name = "C1FlexReport")
+            ' a From date typed into the grid (Enter ends the edit) outlives the grid's rebuilds
+            g.StartEditing(2, 5)
+            Dim editor = FindControls(Of TextBox)(g).Single()
+            editor.Text = "11/09/2026"
+            GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(editor, {New KeyEventArgs(Keys.Enter)})
             g.StartEditing(3, 7)
             f.moveup.PerformClick()
             Assert.Equal({"Project/Name", "Project/Author", "Tasks/Start"}, Layout(f))
             f.Movedown.PerformClick()
             Assert.Equal({"Project/Name", "Tasks/Start", "Project/Author"}, Layout(f))
+            Assert.Equal("11/09/2026", g(2, 5))
             f.Button3.PerformClick()
             Assert.Equal({"Project/Name", "Tasks/Start"}, Layout(f))
             For Each field In {"Finish", "Work", "Duration", "Notes"}

@@ -58,12 +58,15 @@ Public Class ScanTests
         Dim file = Path.GetTempFileName()
         IO.File.Copy(SampleProjectFile, file, True)
         Dim f = OpenScan("1100", file)
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        ' a locale whose dates read "2026. 11. 09. 0:00:00"
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("hu-HU")
         Try
             f.btnScan.PerformClick()
             Dim g = Grid(f, "C1FlexGridScan")
             ' Ticks the row's Select box as a user does (toggled, BeforeEdit and AfterEdit raised).
             g.StartEditing(RowOf(g, 1, "Build"), 4)
-            f.btnScanDetai.PerformClick()
+            Answering(Sub() f.btnScanDetai.PerformClick())
             Dim d = Grid(f, "C1FlexGridDetail")
             ' Column 4 is the row's label, 7 its total; Build's week starts at column 8 (Mon 11-09).
             Dim pwa = RowOf(d, 4, "PWA", 1, "Carl Moe")
@@ -79,7 +82,31 @@ Public Class ScanTests
             Dim saved = New Microsoft.Office.Interop.MSProject.Application(file).ActiveProject.Tasks(3)
             Assert.Equal(32.0 * 60, CDbl(saved.ActualWork))
         Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
             f.Close()
+            IO.File.Delete(file)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PwaHoursNotReadAreNotComparedWithTheTasks()
+        ' a task not yet on the server, and overtime on Build, which PWA is asked about only with the work filters on
+        Dim file = Path.GetTempFileName()
+        Dim x = XDocument.Load(SampleProjectFile)
+        x.Root.Add(New XElement("Task", New XAttribute("UniqueID", 6), New XAttribute("Guid", Guid.NewGuid()), New XAttribute("Name", "Local"),
+                                New XAttribute("Start", "2026-11-16T08:00:00"), New XAttribute("Finish", "2026-11-16T17:00:00")))
+        x.Root.Elements("Task").Single(Function(t) CStr(t.Attribute("Name")) = "Build").Element("Assignment").Element("Day").Add(
+            New XAttribute("ActualOvertimeWork", 2), New XAttribute("ActualOvertimeWorkProtected", 2))
+        x.Save(file)
+        Try
+            For Each scanned In {New With {.Filter = "1100", .Task = "Local"}, New With {.Filter = "0011", .Task = "Build"}}
+                Dim f = OpenScan(scanned.Filter, file)
+                f.btnScan.PerformClick()
+                Dim g = Grid(f, "C1FlexGridScan")
+                Assert.Null(Note(g, RowOf(g, 1, scanned.Task), 3))
+                f.Close()
+            Next
+        Finally
             IO.File.Delete(file)
         End Try
     End Sub

@@ -62,6 +62,14 @@ namespace ProjTool.Tests
             Assert.Equal(40 * 60000m, line.TS_LINE_ACT_SUM_VALUE);
             Assert.Equal(5, line.GetActualsRows().Length);
             Assert.Empty(AdeptTimeSheet.ApprovedPWAData(Ids.Bo, Ids.WebsiteRelaunch.ToString(), Ids.Test, new DateTime(2026, 11, 2), new DateTime(2026, 12, 3)));
+            // a read that fails is told in a message, not passed off as no data
+            int told = 0;
+            var closer = new System.Windows.Forms.Timer { Interval = 100 };
+            closer.Tick += (s, e) => { foreach (var f in System.Windows.Forms.Application.OpenForms.Cast<System.Windows.Forms.Form>().ToList()) { told++; f.Close(); } };
+            closer.Start();
+            Assert.Empty(AdeptTimeSheet.ApprovedPWAData("no resource", Ids.WebsiteRelaunch.ToString(), Ids.Design, new DateTime(2026, 10, 19), new DateTime(2026, 11, 20)));
+            closer.Dispose();
+            Assert.Equal(1, told);
         }
 
         [Fact]

@@ -25,7 +25,8 @@ namespace MsProjectHealth
         /// </summary>
         System.Timers.Timer timer = new System.Timers.Timer(1000);
         /// <summary>
-        /// While true, Grid_MouseDown skips DragMove, so a click on the link text does not also
+        /// Set when the link text is pressed, before the press reaches the Grid. While true,
+        /// Grid_MouseDown skips DragMove and clears it, so a click on the link text does not also
         /// start a window drag.
         /// </summary>
         bool pageCliced = false;
@@ -40,7 +41,7 @@ namespace MsProjectHealth
 
             btnSettings.Click += new RoutedEventHandler(Settings_Click);
             timer.Elapsed += new ElapsedEventHandler(timer_Elapsed);
-            Adept.MouseLeftButtonUp += new MouseButtonEventHandler(Adept_MouseDown);
+            Adept.MouseLeftButtonDown += new MouseButtonEventHandler(Adept_MouseDown);
             CloseIcon.MouseLeftButtonDown += new MouseButtonEventHandler(CloseIcon_MouseLeftButtonDown);
 
             // The scale labels step by 1500/195, about 7.69 per label. ETC1 shows 0% and ETC14
@@ -110,7 +111,6 @@ namespace MsProjectHealth
         {
             pageCliced = true;
             Process.Start("http://www.gauge-vendor.example");
-            pageCliced = false;
         }
 
         void Settings_Click(object sender, RoutedEventArgs e)
@@ -129,6 +129,8 @@ namespace MsProjectHealth
         void modal_UpdateProjectList()
         {
             UpdateSpeedometer();
+            // The dialog is still open: no timed refresh runs until it has closed.
+            timer.Enabled = false;
         }
 
         void WriteStatus(string stat)
@@ -158,6 +160,7 @@ namespace MsProjectHealth
                 MsProjectHealth.Properties.Settings.Default.PosTop = this.Top;
                 MsProjectHealth.Properties.Settings.Default.Save();
             }
+            pageCliced = false;
         }
 
         private void UpdateSpeedometer()
@@ -336,8 +339,8 @@ namespace MsProjectHealth
                 double TotalActWork = Arow.ToList().Sum(ek => ek.TASK_ACT_WORK) / 60000;
                 double TotalWork = Arow.ToList().Sum(ek => ek.TASK_WORK) / 60000;
 
-                // If TotalWork is 0, this gives NaN, and the needle gets a NaN angle.
-                TotalWorkPrecent = ((TotalActWork / TotalWork) * 100);
+                // With no work at all the needle rests at 0%.
+                TotalWorkPrecent = TotalWork > 0 ? ((TotalActWork / TotalWork) * 100) : 0;
 
                 // The earliest start and the latest finish among the work tasks mark out the
                 // project span.
@@ -354,8 +357,9 @@ namespace MsProjectHealth
                     }
                     ));
             }
-            catch (Exception)
+            catch (Exception ex)
             {
+                MessageBox.Show("ERROR:voidShowData" + ex.Message);
             }
         }
 
