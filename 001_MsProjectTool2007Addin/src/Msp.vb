@@ -1,5 +1,4 @@
 Imports System.IO
-Imports control = Microsoft.Office.Core
 Imports Office = Microsoft.Office.Core
 Imports MSPro = Microsoft.Office.Interop.MSProject
 
@@ -17,30 +16,30 @@ Public Class Msp
     Private WithEvents projApp As MSPro.Application
 
 #Region "Define command button"
-    Private WithEvents btnReportsButtons As control.CommandBarButton
-    Private WithEvents btnAboutButtons As control.CommandBarPopup
-    Private WithEvents btnToolButtons As control.CommandBarButton
-    Private WithEvents btnCustomTemplateButtons As control.CommandBarButton
-    Private WithEvents btnUpdates As control.CommandBarButton
-    Private WithEvents btnOpenSmart As control.CommandBarButton
-    Private WithEvents btnAboutProductButtons As control.CommandBarButton
-    Private WithEvents btnAboutAutorButtons As control.CommandBarButton
-    Private WithEvents btnRegisterButtons As control.CommandBarButton
-    Private WithEvents btnDynamicButtons As control.CommandBarButton
-    Private WithEvents btnTellaFriendButtons As control.CommandBarButton
-    Private WithEvents btnProjectDoctorButtons As control.CommandBarButton
-    Private WithEvents btnProjectSettingsButtons As control.CommandBarButton
+    Private WithEvents btnFeedbackButtons As Office.CommandBarButton
+    Private WithEvents btnAboutButtons As Office.CommandBarPopup
+    Private WithEvents btnToolButtons As Office.CommandBarButton
+    Private WithEvents btnCustomTemplateButtons As Office.CommandBarButton
+    Private WithEvents btnUpdates As Office.CommandBarButton
+    Private WithEvents btnOpenSmart As Office.CommandBarButton
+    Private WithEvents btnAboutProductButtons As Office.CommandBarButton
+    Private WithEvents btnAboutAutorButtons As Office.CommandBarButton
+    Private WithEvents btnRegisterButtons As Office.CommandBarButton
+    Private WithEvents btnReportsButtons As Office.CommandBarButton
+    Private WithEvents btnTellaFriendButtons As Office.CommandBarButton
+    Private WithEvents btnProjectDoctorButtons As Office.CommandBarButton
+    Private WithEvents btnProjectSettingsButtons As Office.CommandBarButton
     ''' <summary>
     ''' Nothing here tells addOpenSmart to create the button instead of just showing it again.
     ''' </summary>
-    Private WithEvents btnOpenSmartAdded As control.CommandBarButton = Nothing
-    Private WithEvents btnOpenSmartAddedStandard As control.CommandBarButton = Nothing
+    Private WithEvents btnOpenSmartAdded As Office.CommandBarButton = Nothing
+    Private WithEvents btnOpenSmartAddedStandard As Office.CommandBarButton = Nothing
 #End Region
 
 #Region "Project level variables"
-    Private CommandBarPopup As control.CommandBarPopup
-    Private c As control.CommandBarControl
-    Private s As control.CommandBarControl
+    Private CommandBarPopup As Office.CommandBarPopup
+    Private c As Office.CommandBarControl
+    Private s As Office.CommandBarControl
     Private imgList As New ImageList
 #End Region
 
@@ -167,9 +166,9 @@ Public Class Msp
 #End Region
 
 #Region "Reports button"
-            btnDynamicButtons = CommandBarPopup.Controls.Add( _
+            btnReportsButtons = CommandBarPopup.Controls.Add( _
                 Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
-            With btnDynamicButtons
+            With btnReportsButtons
                 .Caption = "&Reports"
                 .Visible = True
                 .ShortcutText = "Ctrl+R"
@@ -253,10 +252,10 @@ Public Class Msp
             End With
 #End Region
 
-#Region "Report object"
-            btnReportsButtons = CommandBarPopup.Controls.Add( _
+#Region "Feedback object"
+            btnFeedbackButtons = CommandBarPopup.Controls.Add( _
                 Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
-            With btnReportsButtons
+            With btnFeedbackButtons
                 ' Set the button to display this form when clicked.
                 .Caption = "Send Feed Back"
                 .Visible = True
@@ -812,16 +811,16 @@ Type:=Office.MsoControlType.msoControlButton, Temporary:=True)
         f.ShowDialog()
     End Sub
 
-    Private Sub btnDynamicButtons_Click(ByVal Ctrl As _
+    Private Sub btnReportsButtons_Click(ByVal Ctrl As _
         Office.CommandBarButton, ByRef CancelDefault As Boolean) _
-        Handles btnDynamicButtons.Click
+        Handles btnReportsButtons.Click
         Dim f As New Reports
         f.Show()
     End Sub
 
-    Private Sub btnReportsButtons_Click(ByVal Ctrl As _
+    Private Sub btnFeedbackButtons_Click(ByVal Ctrl As _
     Office.CommandBarButton, ByRef CancelDefault As Boolean) _
-    Handles btnReportsButtons.Click
+    Handles btnFeedbackButtons.Click
 
         Dim f As New Feedback
         f.ShowDialog()
