@@ -35,7 +35,7 @@ Public Class OpenSmart
     Private Sub checkOutProject()
         Dim ok As Boolean = True
 
-        Dim checkoutCount As Boolean = False
+        Dim checkoutFailed As Boolean = False
         Dim sError As String = ""
         ' sError is always empty at this point, so the prompt shows only the question.
         If MsgBox(" Do you wish to checkout the selected projects. " & vbCrLf & sError, MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -61,12 +61,12 @@ Public Class OpenSmart
                         End If
 
                     Catch ex As System.Web.Services.Protocols.SoapException
-                        checkoutCount = True
+                        checkoutFailed = True
                         sError = sError & dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString & vbCrLf
                     End Try
                 End If
             Next
-            If checkoutCount = True Then
+            If checkoutFailed = True Then
                 MsgBox("The following projects could not be checkedout " & vbCrLf & sError, MsgBoxStyle.Critical)
             End If
             If ok = True Then
@@ -78,7 +78,7 @@ Public Class OpenSmart
     End Sub
     Private Sub checkinProject()
         Dim ok As Boolean = True
-        Dim checkinCount As Boolean = False
+        Dim checkinFailed As Boolean = False
         Dim sError As String = ""
         If MsgBox(" Do you wish to checkin the selected projects. ", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
         Else
@@ -88,12 +88,12 @@ Public Class OpenSmart
                     Try
                         Program.projectSvc.QueueCheckInProject(Guid.NewGuid, New Guid(dgProjList.Rows(i).Cells(GridCells.PROJ_UID).Value.ToString), True, Guid.NewGuid, "Checked in by:" & My.Settings.ProjectUserName)
                     Catch ex As System.Web.Services.Protocols.SoapException
-                        checkinCount = True
+                        checkinFailed = True
                         sError = sError & dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString & vbCrLf
                     End Try
                 End If
             Next
-            If checkinCount = True Then
+            If checkinFailed = True Then
                 MsgBox("The following projects could not be checkedin " & vbCrLf & sError, MsgBoxStyle.Critical)
             ElseIf ok = True Then
                 MsgBox("Please select at least 1 project", MsgBoxStyle.Exclamation)
@@ -214,12 +214,12 @@ Public Class OpenSmart
                         If Not row(0).ToString = "00000000-0000-0000-0000-000000000000" Then
                             Dim rIndex As Integer = dgProjList.Rows.Add()
                             With dgProjList.Rows(rIndex)
-                                .Cells(0).Value = row(0)
-                                .Cells(1).Value = row(1)
-                                .Cells(2).Value = row(2)
-                                .Cells(4).Value = row(4)
-                                .Cells(3).Value = row(3)
-                                .Cells(5).Value = False
+                                .Cells(GridCells.PROJ_UID).Value = row(0)
+                                .Cells(GridCells.PROJ_NAME).Value = row(1)
+                                .Cells(GridCells.PROJECT_WORKSPACE_URL).Value = row(2)
+                                .Cells(GridCells.PROJ_CHECKOUTBY_NAME).Value = row(4)
+                                .Cells(GridCells.PROJ_TYPE).Value = row(3)
+                                .Cells(GridCells.CheckBox).Value = False
                             End With
                             ' Checked-out projects are drawn in gray.
                             If Not projectRow.Item("PROJ_CHECKOUTBY_NAME").ToString.Equals(String.Empty) Then
@@ -334,9 +334,9 @@ Public Class OpenSmart
         If dgProjList.SelectedRows.Count > 0 Then
             For i As Integer = 0 To dgProjList.RowCount - 1
                 If dgProjList.Rows(i).Selected = True Then
-                    selectedproject = dgProjList.Rows(i).Cells(1).Value.ToString
+                    selectedproject = dgProjList.Rows(i).Cells(GridCells.PROJ_NAME).Value.ToString
                     ' Only a regular project opens; the type of any other is handed back.
-                    If dgProjList.Rows(i).Cells(3).Value.ToString <> "Regular Project" Then type = dgProjList.Rows(i).Cells(3).Value.ToString
+                    If dgProjList.Rows(i).Cells(GridCells.PROJ_TYPE).Value.ToString <> "Regular Project" Then type = dgProjList.Rows(i).Cells(GridCells.PROJ_TYPE).Value.ToString
                 End If
             Next
         Else
@@ -347,17 +347,16 @@ Public Class OpenSmart
 
 
     Private Sub dgProjList_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgProjList.MouseDoubleClick
-        Dim senderGrid As DataGridView = DirectCast(sender, DataGridView)
         Dim ht As DataGridView.HitTestInfo = dgProjList.HitTest(e.X, e.Y)
 
         ' Only a double-click on a cell opens anything; a header or the empty area has no row.
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso ht.Type = DataGridViewHitTestType.Cell Then
             dgProjList.CurrentCell = dgProjList.Rows(ht.RowIndex).Cells(ht.ColumnIndex)
-            ' Column 2 holds the workspace URL, which is opened with the default shell handler. A
-            ' double-click on any other column opens the project.
-            If dgProjList.CurrentCell.ColumnIndex = 2 Then
+            ' The workspace URL is opened with the default shell handler. A double-click on any
+            ' other column opens the project.
+            If dgProjList.CurrentCell.ColumnIndex = GridCells.PROJECT_WORKSPACE_URL Then
                 If dgProjList.CurrentCell.Value.ToString <> "" Then
-                    Dim l_WebPage As Process = Process.Start(dgProjList.CurrentCell.Value.ToString)
+                    Process.Start(dgProjList.CurrentCell.Value.ToString)
                 End If
             Else
                 openProject()
@@ -421,7 +420,6 @@ Public Class OpenSmart
                     ' dialog also reloads the list.
                     If dd.ShowDialog = DialogResult.Cancel Then Exit Sub
 
-                    Dim deletedraft As Boolean = dd.DeleteDraft
                     Dim deleteWSS As Boolean = dd.DeleteWSS
 
                     Me.Cursor = Cursors.WaitCursor
@@ -560,7 +558,6 @@ Public Class OpenSmart
             ' list is still reloaded.
             If MsgBox("Attempting to delete the selected Workspaces. Do you want to continue ?", MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 Me.Cursor = Cursors.WaitCursor
-                Dim selected As Boolean = False
                 For i As Integer = 0 To dgProjList.RowCount - 1
                     Dim cBox As Boolean = CBool(dgProjList.Rows(i).Cells(GridCells.CheckBox).Value)
                     If cBox = True Then
@@ -585,7 +582,6 @@ Public Class OpenSmart
         Dim selected As Boolean = False
 
         For i As Integer = 0 To dgProjList.RowCount - 1
-            Dim wssid As Guid = Guid.NewGuid
             Dim cBox As Boolean = CBool(dgProjList.Rows(i).Cells(GridCells.CheckBox).Value)
             If cBox = True Then
                 Try
@@ -632,7 +628,6 @@ Public Class OpenSmart
     End Sub
 
     Private Sub DataGridDetail_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DataGridDetail.MouseDoubleClick
-        Dim col As Integer = 0
         Dim ht As DataGridView.HitTestInfo = DataGridDetail.HitTest(e.X, e.Y)
 
         If e.Button = Windows.Forms.MouseButtons.Left AndAlso ht.Type = DataGridViewHitTestType.Cell Then
@@ -640,7 +635,7 @@ Public Class OpenSmart
             ' Columns above 1 are the workspace, risks, documents and issues links.
             If DataGridDetail.CurrentCell.ColumnIndex > 1 Then
                 If DataGridDetail.CurrentCell.Value.ToString <> "" Then
-                    Dim l_WebPage As Process = Process.Start(DataGridDetail.CurrentCell.Value.ToString)
+                    Process.Start(DataGridDetail.CurrentCell.Value.ToString)
                 End If
             End If
         End If
