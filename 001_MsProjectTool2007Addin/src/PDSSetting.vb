@@ -41,7 +41,7 @@ Public Class PDSSetting
 
             'set default value for url name
             If URLName.Text.Equals("") Then
-                URLName.Text = DirectCast(DirectCast(GlobalData.objmsp.CurrProject, Microsoft.Office.Interop.MSProject._MSProject).ActiveProject, Microsoft.Office.Interop.MSProject._IProjectDoc).ServerURL
+                URLName.Text = GlobalData.objmsp.CurrProject.ActiveProject.ServerURL
             End If
         Catch ex As Exception
         End Try

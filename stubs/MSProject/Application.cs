@@ -20,15 +20,7 @@ namespace Microsoft.Office.Interop.MSProject
     public delegate void _EProjectApp2_ProjectBeforeTaskDeleteEventHandler(Task tsk, ref bool Cancel);
     public delegate void _EProjectApp2_ProjectBeforePublishEventHandler(Project pj, ref bool Cancel);
 
-    public interface _MSProject
-    {
-        Project ActiveProject { get; }
-        CommandBars CommandBars { get; }
-        bool FileOpen(object Name);
-        bool FileSave();
-    }
-
-    public class Application : _MSProject
+    public class Application
     {
         public Application(string projectFile)
         {

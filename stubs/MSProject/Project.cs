@@ -19,8 +19,6 @@ namespace Microsoft.Office.Interop.MSProject
     public enum PjField { pjTaskFinish = 188743692, pjTaskName = 188743694, pjTaskStart = 188743715, pjResourceName = 205520904 }
     public enum PjAssignmentField { pjAssignmentFinish = 255852561, pjAssignmentStart = 255852575, pjAssignmentWork = 255852591 }
 
-    public interface _IProjectDoc { string Name { get; } string ServerURL { get; } }
-
     /// <summary>1-based collection; a blank task row is null (Nothing), an index outside 1..Count throws as in Project.</summary>
     public class PjCollection<T> : IEnumerable where T : class
     {
@@ -35,7 +33,7 @@ namespace Microsoft.Office.Interop.MSProject
     public class Assignments : PjCollection<Assignment> { internal Assignments(IEnumerable<Assignment> a) : base(a) { } }
     public class TimeScaleValues : PjCollection<TimeScaleValue> { internal TimeScaleValues(IEnumerable<TimeScaleValue> v) : base(v) { } }
 
-    public class Project : _IProjectDoc
+    public class Project
     {
         internal string path, guid;
         internal readonly List<Task> tasks = new List<Task>();      // null = blank row
