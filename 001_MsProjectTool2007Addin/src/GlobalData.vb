@@ -27,7 +27,7 @@ Module GlobalData
 
     Friend UserName As String = ""
     Friend UserResEUID As Integer = 0
-    Private projectGUI As String = ""
+    Private projectGuid As String = ""
 
 #End Region
 
@@ -88,8 +88,8 @@ Module GlobalData
 
             ' This local hides the module field of the same name. The field is still set inside
             ' getProjectGuid.
-            Dim projectGUI As String = getProjectGuid(Name)
-            If (projectGUI = "") Then
+            Dim projectGuid As String = getProjectGuid(Name)
+            If (projectGuid = "") Then
                 MsgBox("All the project is not Loaded correctly. Please close the project (" + Name + ") and reopen again")
                 Exit Sub
             End If
@@ -98,11 +98,11 @@ Module GlobalData
 
                 Dim siteName As String = ""
                 Dim ret5 As Boolean = False
-                Dim gi As Guid = New Guid(projectGUI)
+                Dim gi As Guid = New Guid(projectGuid)
                 ret5 = ProjTool.project.getTemplateInfo(gi, Name, New System.Guid(My.Settings.TemplateGuid), New System.Guid(My.Settings.TemplateLUGuid), siteName)
                 ' "notyet", in any case, skips the workspace check entirely.
                 If Not siteName.ToLower.Equals("notyet") Then
-                    Dim wssData As ProjTool.WssInteropWebSvc.ProjectWSSInfoDataSet = ProjTool.Program.WorkSpace.ReadWssData(New Guid(projectGUI))
+                    Dim wssData As ProjTool.WssInteropWebSvc.ProjectWSSInfoDataSet = ProjTool.Program.WorkSpace.ReadWssData(New Guid(projectGuid))
                     Dim s As ProjTool.WssInteropWebSvc.ProjectWSSInfoDataSet.ProjWssInfoRow() = wssData.ProjWssInfo.Select
                     Dim NeedWorkSpaceURL As Boolean = False
                     ' A workspace URL is requested when there is no WSS row or the first row has
@@ -143,21 +143,21 @@ Module GlobalData
     End Sub
 
     Friend Function getProjectGuid(ByVal projName As String) As String
-        projectGUI = ""
+        projectGuid = ""
         Dim ds As ProjTool.ProjectWebSvc.ProjectDataSet = ProjTool.project.AdeptReadProjectsList(projName)
 
         Dim rows As DataRow() = ds.Project.Select
         ' Zero or several matching projects both give "".
         If rows.Length = 1 Then
-            projectGUI = rows(0).Item("PROJ_UID").ToString
+            projectGuid = rows(0).Item("PROJ_UID").ToString
         End If
-        Return projectGUI
+        Return projectGuid
     End Function
 
     Friend Function getProjectGuid() As String
-        projectGUI = getProjectGuid(objmsp.CurrProject.ActiveProject.Name)
+        projectGuid = getProjectGuid(objmsp.CurrProject.ActiveProject.Name)
 
-        Return projectGUI
+        Return projectGuid
     End Function
 
 
@@ -279,13 +279,13 @@ Module GlobalData
         Try
             Dim timeReportList As List(Of ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow())
 
-            Dim SiteName As String = ""
-            ' This holds the active project's GUID from getProjectGuid, not a site name; it is ""
-            ' unless exactly one project matched.
-            SiteName = GlobalData.getProjectGuid
+            Dim ProjGuid As String = ""
+            ' The active project's GUID from getProjectGuid; it is "" unless exactly one project
+            ' matched.
+            ProjGuid = GlobalData.getProjectGuid
 
             ' The range sent to the service is 14 days wider on each side than start and Finish.
-            timeReportList = ProjTool.AdeptTimeSheet.ApprovedPWAData(rGUID, SiteName, taskGuid, DateAdd(DateInterval.Day, -14, start), DateAdd(DateInterval.Day, 14, Finish))
+            timeReportList = ProjTool.AdeptTimeSheet.ApprovedPWAData(rGUID, ProjGuid, taskGuid, DateAdd(DateInterval.Day, -14, start), DateAdd(DateInterval.Day, 14, Finish))
 
             For Each PWAdataRow As ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow() In timeReportList
                 ' A Nothing entry is passed over.

@@ -61,8 +61,7 @@ namespace ProjTool
             {
                 PSContextInfo psContext = new PSContextInfo(isWindowsUser, userNTAccount, userGuid, trackingGuid, siteId, lcid);
 
-                string psContextString = PSContextInfo.SerializeToString(psContext);
-                return psContextString;
+                return PSContextInfo.SerializeToString(psContext);
             }
         }
     }
@@ -93,7 +92,7 @@ namespace ProjTool
         {
 
             //Get the ListSelect value
-            int listSelectValue = Convert.ToInt32((TimesheetEnum.ListSelect)65);
+            int listSelectValue = 65;
             resUid = resource.GetCurrentUserUid();
 
             //Get the time sheet list dataset
@@ -128,7 +127,7 @@ namespace ProjTool
         /// Method responsible for reading the timesheet line data
         /// of a task that is in progress   
         /// </summary>
-        public static List<TimesheetDataSet.LinesRow[]> ApprovedPWAData(string ResUID, string projGUI, string taskGuid, DateTime startDate, DateTime finishDate)
+        public static List<TimesheetDataSet.LinesRow[]> ApprovedPWAData(string ResUID, string projGuid, string taskGuid, DateTime startDate, DateTime finishDate)
         {
             List<TimesheetDataSet.LinesRow[]> line = new List<TimesheetDataSet.LinesRow[]>();
             try
@@ -136,7 +135,7 @@ namespace ProjTool
                 TimesheetListDataSet timesheetList = null;
 
                 //Get the ListSelect value
-                int listSelectValue = Convert.ToInt32((TimesheetEnum.ListSelect)8);
+                int listSelectValue = (int)TimesheetEnum.ListSelect.Approved;
 
                 //Get the time sheet list dataset
                 Guid resUid = new Guid(ResUID);
@@ -154,7 +153,7 @@ namespace ProjTool
 
 
                             TimesheetDataSet.LinesDataTable linesTable = tsDataSet.Lines;
-                            TimesheetDataSet.LinesRow[] timeSheetLines = (TimesheetDataSet.LinesRow[])(linesTable.Select("PROJ_UID='" + projGUI + "' and TASK_UID='" + taskGuid + "'"));
+                            TimesheetDataSet.LinesRow[] timeSheetLines = (TimesheetDataSet.LinesRow[])(linesTable.Select("PROJ_UID='" + projGuid + "' and TASK_UID='" + taskGuid + "'"));
                             if (timeSheetLines.Length > 0)
                             {
                                 line.Add(timeSheetLines);
@@ -181,7 +180,7 @@ namespace ProjTool
         /// lines data of tasks that are in review and approval mode
         /// i.e. only for status updated and status approved 
         /// </summary>
-        public static bool ReadReviewedTimeSheet(string ResUID,string projGUI,string taskGuid, DateTime startDate, DateTime finishDate,ref decimal TotalActHours)
+        public static bool ReadReviewedTimeSheet(string ResUID,string projGuid,string taskGuid, DateTime startDate, DateTime finishDate,ref decimal TotalActHours)
         {
             TotalActHours = 0;
             bool read = false;
@@ -210,7 +209,7 @@ namespace ProjTool
                             
                             // Iterate thru the lines table to map the tesk guid in the ts lines
 
-                            TimesheetDataSet.LinesRow[] timeSheetLines = (TimesheetDataSet.LinesRow[])(linesTable.Select("PROJ_UID='" + projGUI + "' and TASK_UID='" + taskGuid + "'"));
+                            TimesheetDataSet.LinesRow[] timeSheetLines = (TimesheetDataSet.LinesRow[])(linesTable.Select("PROJ_UID='" + projGuid + "' and TASK_UID='" + taskGuid + "'"));
                             if (timeSheetLines.Length > 0)
                             {
                                 if (timeSheetLines[0].TS_LINE_ACT_SUM_VALUE > 0)
@@ -310,9 +309,7 @@ namespace ProjTool
         private string GetProblemMessage(CertificateProblem Problem)
         {
             string strProblem = "";
-            CertificateProblem p = CertificateProblem.CertEXPIRED;
-
-            string strName = Enum.GetName(p.GetType(), Problem);
+            string strName = Enum.GetName(typeof(CertificateProblem), Problem);
             if (strName != null) strProblem += strName;
             else strProblem = "Unknown Certificate Problem";
 
