@@ -22,8 +22,6 @@ Public Class CustomFields
 
         For Each dr As DataRow In Table.Select()
 
-            Dim prjName As String = ""
-
             CustomFieldName.Items.Add(dr(1))
 
         Next
@@ -42,8 +40,6 @@ Public Class CustomFields
         Table = dataLookup.Table
         LookupTable.Items.Add("Select Template Lookup Table")
         For Each dr As DataRow In Table.Select()
-
-            Dim prjName As String = ""
 
             LookupTable.Items.Add(dr(1))
 

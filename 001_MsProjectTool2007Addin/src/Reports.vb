@@ -27,7 +27,6 @@ Public Class Reports
   Private Sub SetupGrid()
     Dim cl, c, c2 As C1.Win.C1FlexGrid.Column
     Try
-      Dim n As Integer = 0
       With C1FlexReport
         .SelectionMode = C1.Win.C1FlexGrid.SelectionModeEnum.Row
         .Clear(C1.Win.C1FlexGrid.ClearFlags.All, 0, 0)
@@ -88,15 +87,11 @@ Public Class Reports
     Try
       ReportList.Rows.Clear()
    
-      Dim filen As String
       Dim filens() As String
       filens = System.IO.Directory.GetFiles(AppPath)
       For i As Integer = 0 To filens.Length - 1
-        filen = filens(i)
-
         If filens(i).EndsWith(".aro") Then
 
-          Dim row As Integer = 0
           Dim rowObjects(2) As Object
           ' The length runs from the last separator up to and including the dot, so the name keeps
           ' a trailing dot. For "C:\r\Weekly.aro", 11 - 4 = 7 characters from index 5 gives
@@ -647,7 +642,7 @@ Public Class Reports
       rowObjects(5) = r.FromDate
       rowObjects(6) = r.ToDate
 
-      Dim Row As C1.Win.C1FlexGrid.Row = Me.C1FlexReport.AddItem(rowObjects)
+      Me.C1FlexReport.AddItem(rowObjects)
     Next
     For i As Integer = 1 To C1FlexReport.Rows.Count - 1
       C1FlexReport.Rows(i).Selected = False

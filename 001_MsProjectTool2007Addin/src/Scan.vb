@@ -110,7 +110,6 @@ Public Class Scan
         Dim errorType As Integer
         Dim ScanItems() As Object
         Dim ProjectItems() As Object
-        Dim pmRows As DataRow()
         Dim projectHasNote As Boolean
         Dim projectMsg As String
         Dim projFinish As Date
@@ -185,12 +184,11 @@ Public Class Scan
             projStart = CDate(objmsp.CurrProject.ActiveProject.ProjectStart)
             projFinish = CDate(objmsp.CurrProject.ActiveProject.ProjectFinish)
             ProjectItems(3) = ImageList1.Images(0)
-            pmRows = Nothing
             ' The project data must hold exactly one project. Tasks is replaced here with the
             ' server's task table, which the per-task GUID lookup below reads.
-            If Not IsNothing(ProjectManager) AndAlso ProjectManager.Project.Select().Length = 1 Then
-                ownerId = ProjectManager.Project(0).ProjectOwnerID
-                Tasks = ProjectManager.Task
+            If Not IsNothing(PwaProject) AndAlso PwaProject.Project.Select().Length = 1 Then
+                ownerId = PwaProject.Project(0).ProjectOwnerID
+                Tasks = PwaProject.Task
                 resData = ProjTool.Program.resource.ReadResource(ownerId)
                 If resData.Resources.Select().Length > 0 Then
                     ProjMan = resData.Resources(0).RES_NAME
@@ -508,12 +506,10 @@ Public Class Scan
     Private Function getTotalResourceWork(ByVal task As Microsoft.Office.Interop.MSProject.Task, ByVal type As PjAssignmentTimescaledData, ByVal scale As PjTimescaleUnit, ByRef resHours As Double) As Double
         Dim total As Double = 0
         Dim strValue As String
-        Dim strSql As String
         Dim tsvs As TimeScaleValues
         Dim tries As Integer
         Dim retry As Boolean
         Try
-            strSql = ""
             strValue = ""
             For Each curAssignment As Microsoft.Office.Interop.MSProject.Assignment In task.Assignments
                 Select Case type
@@ -687,7 +683,6 @@ Public Class Scan
             selectedUID = 0
             If CBool(C1FlexGridScan.GetData(e.Row, "Select")) = True Then
                 btnScanDetai.Enabled = True
-                Dim tmpstr As String = C1FlexGridScan.Item(e.Row, 5)
                 selectedUID = C1FlexGridScan.Item(e.Row, 0)
 
             End If
@@ -1113,15 +1108,11 @@ Public Class Scan
             AutoScanItems(3) = curAssignment.Finish.ToString.Substring(0, 10)
             AutoScanItems(4) = IIf(ovt, "PWA ovt.", "PWA")
 
-            Dim Tuid As Integer = task.UniqueID
             Dim rguid, tguid As String
             tguid = curAssignment.TaskGuid
             rguid = curAssignment.ResourceGuid
-            Dim PWAtotal As Decimal = Nothing
-
             Dim pguid As String = ""
             pguid = GlobalData.getProjectGuid
-            Dim totalhoursTMP As Double = 0
             Dim TimeSheetView As List(Of ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow())
             TimeSheetView = ProjTool.AdeptTimeSheet.ApprovedPWAData(rguid, pguid, tguid, DateAdd(DateInterval.Day, -14, CDate(curAssignment.Start)), DateAdd(DateInterval.Day, 14, CDate(curAssignment.Finish)))
             Dim totalhours As Double = 0
@@ -1130,7 +1121,6 @@ Public Class Scan
             For Each linesrowarr As ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow() In TimeSheetView
                 If IsNothing(linesrowarr) Then Exit Sub
                 For Each lineRow As ProjTool.TimeSheetWebSvc.TimesheetDataSet.LinesRow In linesrowarr
-                    Dim sum As Integer = 0
                     For Each actualrows As ProjTool.TimeSheetWebSvc.TimesheetDataSet.ActualsRow In lineRow.GetActualsRows
                         Dim shours As Double = 0
                         If ovt Then
@@ -1310,9 +1300,7 @@ Public Class Scan
                 .Cols(3).AllowMerging = True
                 .Cols(4).AllowMerging = True
                 .Cols(5).AllowMerging = True
-                Dim tmpsum As Double
                 For r As Integer = 0 To .Rows.Count - 1
-                    tmpsum = 0
                     For c As Integer = 6 To .Cols.Count - 1
                         If CStr(.Item(r, 1)).Equals(name) Then
                             cr = Me.C1FlexGridDetail.GetCellRange(r, 1, r, 5)
@@ -1372,8 +1360,6 @@ Public Class Scan
         Dim ret As Double = 0
         Try
 
-            Dim strSql As String = ""
-            Dim d As String = ""
             System.Windows.Forms.Application.DoEvents()
 
             Dim AutoScanItems(Me.C1FlexGridDetail.Cols.Count) As Object
@@ -1722,18 +1708,18 @@ Public Class Scan
 
     Dim ApprovedPWAData As DataTable
 
-    Dim ProjectManager As ProjTool.ProjectWebSvc.ProjectDataSet = Nothing
+    Dim PwaProject As ProjTool.ProjectWebSvc.ProjectDataSet = Nothing
     Dim Tasks As ProjTool.ProjectWebSvc.ProjectDataSet.TaskDataTable = Nothing
     Dim DatabaseProjectUniqueID As Integer = Nothing
     Dim ProjMan As String = "TBD"
 
     ''' <summary>
-    ''' Reads the active project, with its tasks, from Project Server into ProjectManager, which
+    ''' Reads the active project, with its tasks, from Project Server into PwaProject, which
     ''' btnScan takes the owner and the task table from.
     ''' </summary>
     Private Sub LoadDataFromPwa()
         Try
-            ProjectManager = ProjTool.Program.projectSvc.ReadProject(New Guid(GlobalData.getProjectGuid), ProjTool.ProjectWebSvc.DataStoreEnum.WorkingStore)
+            PwaProject = ProjTool.Program.projectSvc.ReadProject(New Guid(GlobalData.getProjectGuid), ProjTool.ProjectWebSvc.DataStoreEnum.WorkingStore)
         Catch ex As Exception
             MsgBox("LoadDataFromPwa:" & ex.Message)
         End Try
