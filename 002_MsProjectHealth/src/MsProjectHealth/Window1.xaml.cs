@@ -34,10 +34,6 @@ namespace MsProjectHealth
         public Window1()
         {
             InitializeComponent();
-            
-            DateTime TimeNow = DateTime.Now;
-            TimeZone localZone = TimeZone.CurrentTimeZone;
-            TimeSpan currentOffset = localZone.GetUtcOffset(TimeNow);
 
             btnSettings.Click += new RoutedEventHandler(Settings_Click);
             timer.Elapsed += new ElapsedEventHandler(timer_Elapsed);
@@ -186,7 +182,7 @@ namespace MsProjectHealth
                     WriteStatus("Could not find the project");
                     if (selectedPrj != null)
                     {
-                        voidShowData(selectedPrj);
+                        ShowData(selectedPrj);
                         WriteStatus(selectedPrj.Project[0].PROJ_NAME);
                     }
                 }
@@ -319,7 +315,7 @@ namespace MsProjectHealth
             return countHighestTone;
         }
 
-        void voidShowData(ProjectDataSet selectedPrj)
+        void ShowData(ProjectDataSet selectedPrj)
         {
             try
             {
@@ -336,30 +332,30 @@ namespace MsProjectHealth
                 Arow = Arow.Where(ts => !(ts.TASK_IS_MILESTONE || ts.TASK_IS_SUMMARY)).ToArray();
 
                 // PSI work values are divided by 60000, which turns them into hours.
-                double TotalActWork = Arow.ToList().Sum(ek => ek.TASK_ACT_WORK) / 60000;
-                double TotalWork = Arow.ToList().Sum(ek => ek.TASK_WORK) / 60000;
+                double TotalActWork = Arow.Sum(ek => ek.TASK_ACT_WORK) / 60000;
+                double TotalWork = Arow.Sum(ek => ek.TASK_WORK) / 60000;
 
                 // With no work at all the needle rests at 0%.
                 TotalWorkPrecent = TotalWork > 0 ? ((TotalActWork / TotalWork) * 100) : 0;
 
                 // The earliest start and the latest finish among the work tasks mark out the
                 // project span.
-                dt = Arow.ToList().Count > 0 ? Arow.ToList().OrderBy(ass => ass.TASK_START_DATE).First().TASK_START_DATE : DateTime.MinValue;
-                dtFinnish = Arow.ToList().Count > 0 ? Arow.ToList().OrderBy(ass => ass.TASK_FINISH_DATE).Last().TASK_FINISH_DATE : DateTime.MaxValue;
+                dt = Arow.Length > 0 ? Arow.OrderBy(ass => ass.TASK_START_DATE).First().TASK_START_DATE : DateTime.MinValue;
+                dtFinnish = Arow.Length > 0 ? Arow.OrderBy(ass => ass.TASK_FINISH_DATE).Last().TASK_FINISH_DATE : DateTime.MaxValue;
 
                 // The UI updates run on the dispatcher thread, since this method is called from
                 // the timer thread.
                 this.Dispatcher.Invoke(DispatcherPriority.Normal, new Action(
                     delegate
                     {
-                        CalcHealth(selectedPrj, TotalActWork, TotalWork, Arow.ToList().Count(), dt, dtFinnish);
+                        CalcHealth(selectedPrj, TotalActWork, TotalWork, Arow.Length, dt, dtFinnish);
                         minuteHand.Angle = CalcAngle(TotalWorkPrecent);
                     }
                     ));
             }
             catch (Exception ex)
             {
-                MessageBox.Show("ERROR:voidShowData" + ex.Message);
+                MessageBox.Show("ERROR:ShowData" + ex.Message);
             }
         }
 
