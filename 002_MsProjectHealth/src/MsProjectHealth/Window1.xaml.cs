@@ -195,7 +195,7 @@ namespace MsProjectHealth
                         // A failed login clears the bar and puts the needle back at the -100 rest
                         // angle.
                         ProjHealth.Children.Clear();
-                        minuteHand.Angle = -100;
+                        needle.Angle = -100;
                     }));
                 WriteStatus("Could not login");
             }
@@ -349,7 +349,7 @@ namespace MsProjectHealth
                     delegate
                     {
                         CalcHealth(selectedPrj, TotalActWork, TotalWork, Arow.Length, dt, dtFinnish);
-                        minuteHand.Angle = CalcAngle(TotalWorkPrecent);
+                        needle.Angle = CalcAngle(TotalWorkPrecent);
                     }
                     ));
             }
@@ -367,7 +367,7 @@ namespace MsProjectHealth
                 Top = Properties.Settings.Default.PosTop;
             }
 
-            minuteHand.Angle = -100;
+            needle.Angle = -100;
             if (!Properties.Settings.Default.IsSetUp)
             {
                 FirstTimeUser modal = new FirstTimeUser();
