@@ -97,9 +97,8 @@ Module GlobalData
 
 
                 Dim siteName As String = ""
-                Dim ret5 As Boolean = False
                 Dim gi As Guid = New Guid(projectGuid)
-                ret5 = ProjTool.project.getTemplateInfo(gi, Name, New System.Guid(My.Settings.TemplateGuid), New System.Guid(My.Settings.TemplateLUGuid), siteName)
+                ProjTool.project.getTemplateInfo(gi, Name, New System.Guid(My.Settings.TemplateGuid), New System.Guid(My.Settings.TemplateLUGuid), siteName)
                 ' "notyet", in any case, skips the workspace check entirely.
                 If Not siteName.ToLower.Equals("notyet") Then
                     Dim wssData As ProjTool.WssInteropWebSvc.ProjectWSSInfoDataSet = ProjTool.Program.WorkSpace.ReadWssData(New Guid(projectGuid))
@@ -179,7 +178,6 @@ Module GlobalData
     ' This is where the time-consuming work is done. 
     Private Function TimeConsumingOperation(ByVal bw As System.ComponentModel.BackgroundWorker) As Integer
         Dim x As Integer = 0
-        Dim ret As Boolean = True
         Try
             ' Cancellation is checked only between two-minute sleeps, so a stop can take up to
             ' 120000 ms to take effect. An exception ends the loop, and 0 is returned.

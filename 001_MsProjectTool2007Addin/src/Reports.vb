@@ -580,8 +580,8 @@ Public Class Reports
         selectedID = CInt(C1FlexReport(e.Row, 0)) - 1
       End If
       ' An edited filter date is kept in selectlist, which the grid is rebuilt from.
-      selectlist(e.Row - 1).FromDate = CStr(C1FlexReport(e.Row, 5))
-      selectlist(e.Row - 1).ToDate = CStr(C1FlexReport(e.Row, 6))
+      selectlist(e.Row - 1).FromDate = CStr(C1FlexReport(e.Row, "FromDate"))
+      selectlist(e.Row - 1).ToDate = CStr(C1FlexReport(e.Row, "ToDate"))
       For di As Integer = 1 To C1FlexReport.Rows.Count - 1
         If selectedID + 1 <> CInt(C1FlexReport(di, 0)) Then
           C1FlexReport(di, "Select") = False

@@ -444,13 +444,13 @@ Public Class Scan
 
                 ScanItems(errorCol) = errorText
                 ' errorType picks the icon: 0 check, 1 warning, 2 delete.
-                ScanItems(3) = ImageList1.Images(errorType)
+                ScanItems(statusCol) = ImageList1.Images(errorType)
                 taskRow = C1FlexGridScan.AddItem(ScanItems)
                 If hasError Then
                     ' The note text is read back from the hidden error column and attached to the
-                    ' status icon cell (column 3) through UserData.
+                    ' status icon cell through UserData.
                     note = New CellNote(CStr(C1FlexGridScan(taskRow.Index, errorCol)))
-                    noteRange = C1FlexGridScan.GetCellRange(taskRow.Index, 3)
+                    noteRange = C1FlexGridScan.GetCellRange(taskRow.Index, statusCol)
                     noteRange.UserData = note
                 End If
             Next
